@@ -69,6 +69,7 @@ Public Class DesignGallery
                     ' The registry entry is keyed by the value in the first column of the selected
                     ' row, not by its position in the grid.
                     RWRegistry.WriteDescription(.Value, newDescription, sRegPath + "\\Gallery\\ClipartGalleryDescriptions")
+                    updateXaraInfotxt.UpdateDescription(CStr(dgvDesignGallery.SelectedRows(0).Cells("FolderPath").Value), oldDescription, newDescription)
                 End With
             Else
                 dgvDesignGallery.CurrentCell.Value = oldDescription

@@ -59,6 +59,7 @@ Public Class FillsGallery
                 ' The rename is keyed by the row's Number cell, not by its position in the grid.
                 Dim desc As DataGridViewCell = dgvFillsGallery.SelectedRows(0).Cells(0)
                 RWRegistry.WriteDescription(desc.Value, newDescription, sRegPath + "\\Gallery\\FillsGalleryDescriptions")
+                updateXaraInfotxt.UpdateDescription(CStr(dgvFillsGallery.SelectedRows(0).Cells("FolderPath").Value), oldDescription, newDescription)
             Else
                 dgvFillsGallery.CurrentCell.Value = oldDescription
             End If

@@ -44,6 +44,13 @@ Partial Public Class ZalraNor
         End Try
     End Sub
 
+    ''' <summary>Prints the summary that buildsParagraph made, for Print and Print Preview alike.</summary>
+    Private Sub PrintDocument1_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
+        Using oFont As New Font("Arial", 9)
+            e.Graphics.DrawString(sParagraph, oFont, Brushes.Black, e.MarginBounds)
+        End Using
+    End Sub
+
     Private Sub Help_About_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Help_About.Click
         TabControl2.SelectedTab = tabAbout
     End Sub
@@ -309,7 +316,7 @@ Partial Public Class ZalraNor
 #Region "File Menu"
 
 
-    Private Sub RecentlyOpenedFilesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RecentlyOpenedFilesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RecentlyOpenedFilesToolStripMenuItem.Click, RecentlyOpenedFiles.Click
         ' Show is modeless, so every click opens another window.
         Dim newForm As Form = New RecentFiles
         newForm.Show()
@@ -318,7 +325,7 @@ Partial Public Class ZalraNor
     ''' <summary>
     ''' Modeless. Repeated clicks open separate gallery windows.
     ''' </summary>
-    Private Sub DesignClipArtGalleryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DesignClipArtGalleryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DesignClipArtGalleryToolStripMenuItem.Click
         Dim newForm As Form = New DesignGallery
         newForm.Show()
     End Sub
@@ -326,7 +333,7 @@ Partial Public Class ZalraNor
     ''' <summary>
     ''' Modeless, as with the other galleries.
     ''' </summary>
-    Private Sub FillsGalleryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FillsGalleryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FillsGalleryToolStripMenuItem.Click
         Dim newForm As Form = New FillsGallery
         newForm.Show()
     End Sub
@@ -338,7 +345,7 @@ Partial Public Class ZalraNor
     ''' <summary>
     ''' Writes 1 when checked and 0 when unchecked, in the same way as the mouse wheel zoom setting.
     ''' </summary>
-    Private Sub cbMultiLayerClipboard_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbMultiLayerClipboard_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbMultiLayerClipboard.Click
         If cbMultiLayerClipboard.Checked Then
             Dim tweakTag As String = Me.TreeView1.SelectedNode.Tag
             RWRegistry.SetMultiLayerClipboard(tweakTag, 1)

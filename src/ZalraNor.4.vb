@@ -175,6 +175,48 @@ Partial Public Class ZalraNor
 
 #End Region
 
+#Region "Arrow Scales 1 and 2"
+
+    Private Sub pbArrow1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles pbArrow1.MouseDown, pbArrow2.MouseDown
+        If eventSender Is pbArrow1 Then Me.nupArrow1.Focus() Else Me.nupArrow2.Focus()
+    End Sub
+
+    Private Sub pbArrow1_MouseUp(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles pbArrow1.MouseUp
+        If eventArgs.Button.ToString = "Right" And Me.pbArrow1.Enabled = True Then
+            If MsgBox("Are you sure you want to" & vbCr & "set Arrow Scale 1 to Default?", MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question, "WARNING: Arrow Scale 1") = MsgBoxResult.Yes Then
+                Me.nupArrow1.Value = 3
+            End If
+            k_Control_Active = False
+        End If
+    End Sub
+
+    Private Sub pbArrow2_MouseUp(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles pbArrow2.MouseUp
+        If eventArgs.Button.ToString = "Right" And Me.pbArrow2.Enabled = True Then
+            If MsgBox("Are you sure you want to" & vbCr & "set Arrow Scale 2 to Default?", MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question, "WARNING: Arrow Scale 2") = MsgBoxResult.Yes Then
+                Me.nupArrow2.Value = 8
+            End If
+            k_Control_Active = False
+        End If
+    End Sub
+
+    ''' <summary>Draws the arrow head of scale 1 or 2 the way pbArrow3_Paint draws scale 3.</summary>
+    Private Sub pbArrow1_Paint(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.PaintEventArgs) Handles pbArrow1.Paint, pbArrow2.Paint
+        Dim Ratio As Double = 1.16666667
+        Dim Length_Cm As Double = If(eventSender Is pbArrow1, Me.nupArrow1.Value, Me.nupArrow2.Value)
+        Dim X As Integer = CType(eventSender, PictureBox).Width
+        Dim Y As Integer = CType(eventSender, PictureBox).Height
+        eventArgs.Graphics.DrawLine(Pens.Black, CInt((X * 3 / 4) + (Length_Cm / 2)), CInt(Y / 2), CInt(X / 2 + (Length_Cm / 2)), CInt(Y / 2))
+        Dim apt(0 To 4) As Point
+        apt(0) = New Point((X / 2) + (Length_Cm / 2), Y / 2)
+        apt(1) = New Point((X / 2) + (Length_Cm / 2), (Y / 2) - ((Length_Cm - 1) / 2 + 1))
+        apt(2) = New Point(((X / 2) + (Length_Cm / 2)) - (Length_Cm * Ratio), Y / 2)
+        apt(3) = New Point((X / 2) + (Length_Cm / 2), (Y / 2) + ((Length_Cm - 1) / 2 + 1))
+        apt(4) = apt(0)
+        eventArgs.Graphics.FillPolygon(Brushes.Black, apt)
+    End Sub
+
+#End Region
+
 #Region "Reset Button Related"
 
     '#############################################################################################################################################
@@ -302,7 +344,7 @@ Partial Public Class ZalraNor
 
             If Me.gbFreehandEndHitDetect.Enabled = True Then
                 RWRegistry.SetFreehandEndHitDetect(Me.TreeView1.SelectedNode.Tag, 12)
-                Me.nFillBlobHitDetect.Value = 12
+                Me.nFreehandEndHitDetect.Value = 12
             End If
 
             RWRegistry.SetGuidesLayerColor(Me.TreeView1.SelectedNode.Tag, RGB)

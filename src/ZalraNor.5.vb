@@ -286,7 +286,7 @@ Partial Public Class ZalraNor
             If cbInstantPreview.Checked = True Then
                 sParagraph = sParagraph & "Use Instant Preview: Yes" & vbCrLf
             Else
-                sParagraph = sParagraph & "Use Instand Preview: No" & vbCrLf
+                sParagraph = sParagraph & "Use Instant Preview: No" & vbCrLf
             End If
         End If
 
