@@ -122,7 +122,7 @@ Public Class RecentFiles
 
         Else
             ' Opens with whatever program the shell associates with the file.
-            System.Diagnostics.Process.Start(sFile)
+            DesktopOpener.Open(sFile)
         End If
 
 

@@ -365,7 +365,7 @@ Partial Public Class ZalraNor
 
 #Region "FTP Trace"
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
-        System.Diagnostics.Process.Start("http://live.sysinternals.com/Dbgview.exe")
+        DesktopOpener.Open("http://live.sysinternals.com/Dbgview.exe")
     End Sub
 
     ''' <summary>

@@ -219,10 +219,10 @@ Partial Public Class ZalraNor
 #End Region
 
     Private Sub LinkLabel2_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
-        System.Diagnostics.Process.Start("http://www.xara.com")
+        DesktopOpener.Open("http://www.xara.com")
     End Sub
     Private Sub LinkLabel3_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel3.LinkClicked
-        System.Diagnostics.Process.Start("http://www.talkgraphics.com")
+        DesktopOpener.Open("http://www.talkgraphics.com")
     End Sub
 
     Private Sub SettingsToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SettingsToolStripMenuItem1.Click, File_Load_Settings.Click
