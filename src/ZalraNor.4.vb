@@ -181,19 +181,12 @@ Partial Public Class ZalraNor
         If eventSender Is pbArrow1 Then Me.nupArrow1.Focus() Else Me.nupArrow2.Focus()
     End Sub
 
-    Private Sub pbArrow1_MouseUp(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles pbArrow1.MouseUp
-        If eventArgs.Button.ToString = "Right" And Me.pbArrow1.Enabled = True Then
-            If MsgBox("Are you sure you want to" & vbCr & "set Arrow Scale 1 to Default?", MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question, "WARNING: Arrow Scale 1") = MsgBoxResult.Yes Then
-                Me.nupArrow1.Value = 3
-            End If
-            k_Control_Active = False
-        End If
-    End Sub
-
-    Private Sub pbArrow2_MouseUp(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles pbArrow2.MouseUp
-        If eventArgs.Button.ToString = "Right" And Me.pbArrow2.Enabled = True Then
-            If MsgBox("Are you sure you want to" & vbCr & "set Arrow Scale 2 to Default?", MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question, "WARNING: Arrow Scale 2") = MsgBoxResult.Yes Then
-                Me.nupArrow2.Value = 8
+    ' Right-click resets scale 1 to 3 and scale 2 to 8, the defaults cmdReset_Click uses.
+    Private Sub pbArrow1_MouseUp(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles pbArrow1.MouseUp, pbArrow2.MouseUp
+        Dim iScale As Integer = If(eventSender Is pbArrow1, 1, 2)
+        If eventArgs.Button.ToString = "Right" And CType(eventSender, PictureBox).Enabled = True Then
+            If MsgBox("Are you sure you want to" & vbCr & "set Arrow Scale " & iScale & " to Default?", MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question, "WARNING: Arrow Scale " & iScale) = MsgBoxResult.Yes Then
+                If iScale = 1 Then Me.nupArrow1.Value = 3 Else Me.nupArrow2.Value = 8
             End If
             k_Control_Active = False
         End If
