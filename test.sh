@@ -6,7 +6,8 @@ set -e -o pipefail
 cd "$(dirname "$0")"
 dotnet build stubs -o stubs/bin
 dotnet build tests -o tests/bin/out
-runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
+packages=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')
+runner="$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 export MONO_IOMAP=all PATH="$PWD/stubs:$PATH"
 status=0 passed=0 failed=0
 for filter in "-class ZalraNor.Tests.NoXaraTests" "-noclass ZalraNor.Tests.NoXaraTests"; do
