@@ -263,7 +263,9 @@ Partial Public Class ZalraNor
                 Case "Transparency Becomes Current" : If cbTransparencyBecomesCurrent.Enabled Then RWRegistry.SetTransparencyBecomesCurrent(Path, iYes)
                 Case "Zoom to Fit on Import" : If cbZoomToFit.Enabled Then RWRegistry.SetZoomToFitOnImport(Path, iYes)
                 Case "Mouse Wheel set to Zoom", "Mouse Wheel set to Scroll" : If cbMouseWheelZoom.Enabled Then RWRegistry.SetMouseWheelZoom(Path, If(sName = "Mouse Wheel set to Zoom", 1, 0))
-                Case "Guides Color" : If btnColour.Enabled Then RWRegistry.SetGuidesLayerColor(Path, New Integer() {ReadColour(sValue).R, ReadColour(sValue).G, ReadColour(sValue).B})
+                Case "Guides Color"
+                    Dim oGuides As Color = ReadColour(sValue)
+                    If btnColour.Enabled Then RWRegistry.SetGuidesLayerColor(Path, New Integer() {oGuides.R, oGuides.G, oGuides.B})
                 Case "Mask Color" : If btnMaskColor.Enabled Then RWRegistry.SetMaskColor(Path, ColorTranslator.ToWin32(ReadColour(sValue)))
                 Case "Deactivation Color" : If btnDeactivationColor.Enabled Then RWRegistry.SetDeactivationColor(Path, ReadColour(sValue).ToArgb() And &HFFFFFF)
                 Case "Selection Color" : If btnSelectionColor.Enabled Then RWRegistry.SetSelectionColor(Path, ReadColour(sValue).ToArgb() And &HFFFFFF)
