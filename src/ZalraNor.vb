@@ -90,6 +90,26 @@ Partial Public Class ZalraNor
         If TreeView1.Nodes.Count > 0 Then
             TreeView1.SelectedNode = TreeView1.Nodes(0)
         End If
+        If Environment.OSVersion.Platform = PlatformID.Unix Then HandOnSpinBoxEvents(Me)
+    End Sub
+
+    ''' <summary>
+    ''' Mono raises a spin box's KeyUp and Click only on its inner text box and up/down buttons;
+    ''' Windows hands them on to the spin box, where its handlers wait. This hands them on.
+    ''' </summary>
+    Private Sub HandOnSpinBoxEvents(ByVal oParent As Control)
+        Dim oOnKeyUp = GetType(Control).GetMethod("OnKeyUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        For Each oControl As Control In oParent.Controls
+            If TypeOf oControl Is NumericUpDown Then
+                Dim oSpinBox As Control = oControl
+                For Each oInner As Control In oSpinBox.Controls
+                    AddHandler oInner.KeyUp, Sub(s As Object, e As KeyEventArgs) oOnKeyUp.Invoke(oSpinBox, New Object() {e})
+                    AddHandler oInner.Click, Sub(s As Object, e As EventArgs) InvokeOnClick(oSpinBox, e)
+                Next
+            Else
+                HandOnSpinBoxEvents(oControl)
+            End If
+        Next
     End Sub
 
     Private Sub TreeView1_AfterSelect(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeView1.AfterSelect

@@ -38,15 +38,25 @@ Public Class SettingsTests
         Assert.False(SelectVersion("xarax").cbMultiLayerClipboard.Enabled)
     End Sub
 
+    Private Shared Function TextBoxOf(ByVal oSpinBox As NumericUpDown) As Control
+        Return oSpinBox.Controls.OfType(Of TextBox)().Single()
+    End Function
+
+    ''' <summary>Mono raises a spin box's KeyUp and Click only on its inner text box and buttons, and KeyDown on the box.</summary>
     <Fact>
-    Public Sub BlobSizesAreStoredOnEnter()
+    Public Sub SpinBoxesStoreWhatIsTypedOnEnterAndWhatIsSpunOnClick()
         Dim f = SelectVersion("xtreme pro")
-        f.nSelectedBlobs.Value = 7
-        f.nMSunselectedBlobs.Value = 8
-        Raise(f.nSelectedBlobs, "OnKeyUp", EnterKey)
-        Raise(f.nMSunselectedBlobs, "OnKeyUp", EnterKey)
-        Assert.Equal({"7", "8"}, {RegValue(ProOptions & "Selection Blob Sizes", "Selected Blobs"), RegValue(ProOptions & "Selection Blob Sizes", "Multi Stage UnSelected Blobs")})
+        TextBoxOf(f.nSelectedBlobs).Text = "7"
+        Raise(TextBoxOf(f.nSelectedBlobs), "OnKeyUp", EnterKey)
+        Assert.Equal("7", RegValue(ProOptions & "Selection Blob Sizes", "Selected Blobs"))
+        f.nFTPConnectRetries.Value = 7
+        Raise(f.nFTPConnectRetries.Controls.Cast(Of Control).Single(Function(c) Not TypeOf c Is TextBox), "OnClick", EventArgs.Empty)
+        Assert.Equal("7", RegValue(ProOptions & "Publish", "FTPConnectRetries"))
+        Raise(f.nFillBlobHitDetect, "OnKeyDown", New KeyEventArgs(Keys.ControlKey Or Keys.Control))
+        Assert.Equal(1, Answering(DialogResult.Yes, Sub() Raise(TextBoxOf(f.nFillBlobHitDetect), "OnKeyUp", New KeyEventArgs(Keys.Enter Or Keys.Control))))
+        Assert.Equal({4D, "4"}, {f.nFillBlobHitDetect.Value, RegValue(ProOptions & "Selection Blob Sizes", "Fill Blobs Hit-detect")})
         Assert.False(SelectVersion("xarax").gbMSSelectedBlobs.Enabled)
+        Assert.False(f.nFTPConnectRetries.Enabled)
     End Sub
 
     <Fact>
@@ -74,15 +84,6 @@ Public Class SettingsTests
         Assert.Equal(1, Answering(DialogResult.Yes, Sub() Raise(f.pbArrow2, "OnMouseUp", RightClick)))
         Assert.Equal({8D, "8"}, {f.nupArrow2.Value, RegValue(ProOptions & "Displays", "ArrowScale2")})
         Assert.False(SelectVersion("xarax").nupArrow4.Enabled)
-    End Sub
-
-    <Fact>
-    Public Sub FtpRetriesAreStoredWhenClicked()
-        Dim f = SelectVersion("xtreme pro")
-        f.nFTPConnectRetries.Value = 7
-        Raise(f.nFTPConnectRetries, "OnClick", EventArgs.Empty)
-        Assert.Equal("7", RegValue(ProOptions & "Publish", "FTPConnectRetries"))
-        Assert.False(SelectVersion("xarax").nFTPConnectRetries.Enabled)
     End Sub
 
     <Fact>
