@@ -15,6 +15,8 @@ Partial Public Class ZalraNor
 
         Me.PrintDocument1.DocumentName = Me.TreeView1.SelectedNode.Text & " List of Registry Tweaks"
         Me.PrintDialog1.Document = Me.PrintDocument1
+        ' Printing starts from the printer's controller, whatever a preview left on the document.
+        Me.PrintDocument1.PrintController = New System.Drawing.Printing.StandardPrintController()
 
         Dim result As DialogResult = PrintDialog1.ShowDialog()
 
@@ -32,6 +34,8 @@ Partial Public Class ZalraNor
         buildsParagraph()
         Try
             PrintPreviewDialog1.Document = PrintDocument1
+            ' The preview starts from its own controller, whatever a print left on the document.
+            PrintDocument1.PrintController = New System.Drawing.Printing.PreviewPrintController()
             PrintPreviewDialog1.Height = Me.Height
             ' Gives the preview a 4:3 shape. For example, a form height of 600 yields a width of
             ' 800.

@@ -51,7 +51,7 @@ Public MustInherit Class FormTest
     Protected Shared ReadOnly RightClick As New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0)
     Protected Shared ReadOnly EnterKey As New KeyEventArgs(Keys.Enter)
 
-    ''' <summary>Answers every message box that the action shows with the given button; returns how many.</summary>
+    ''' <summary>Answers every dialog that the action shows with the given button (OK through its own button); returns how many.</summary>
     Protected Shared Function Answering(ByVal oAnswer As DialogResult, ByVal oAction As Action) As Integer
         Dim iShown As Integer = 0
         Using oTimer As New Timer With {.Interval = 50}
@@ -59,7 +59,11 @@ Public MustInherit Class FormTest
                                         For Each oForm As Form In Application.OpenForms.Cast(Of Form).ToArray()
                                             If oForm.Modal Then
                                                 iShown += 1
-                                                oForm.DialogResult = oAnswer
+                                                If oAnswer = DialogResult.OK AndAlso oForm.AcceptButton IsNot Nothing Then
+                                                    oForm.AcceptButton.PerformClick()
+                                                Else
+                                                    oForm.DialogResult = oAnswer
+                                                End If
                                             End If
                                         Next
                                     End Sub
