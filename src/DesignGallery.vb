@@ -35,7 +35,10 @@ Public Class DesignGallery
                 ' as the four grid columns. An entry with fewer than four parts throws and ends in
                 ' the message below, and rows added before it stay.
                 aGallery = Split(ret, ";")
-                dgvDesignGallery.Rows.Add(aGallery(0), aGallery(1), aGallery(2), aGallery(3))
+                ' The row holds its values before it is added, as adding it can make it current.
+                Dim oRow As New DataGridViewRow
+                oRow.CreateCells(dgvDesignGallery, aGallery(0), aGallery(1), aGallery(2), aGallery(3))
+                dgvDesignGallery.Rows.Add(oRow)
                 count += 1
                 ' Offers the 1-based row numbers 1 to count as targets for the move-to-row box.
                 cboRows.Items.Add(count.ToString)
@@ -217,6 +220,8 @@ Public Class DesignGallery
             ' grid.
             RWRegistry.SetGallerySubKeys(galRegPath, CStr(i + 1), CStr(dgvDesignGallery.Rows(i).Cells("Description").Value), CStr(dgvDesignGallery.Rows(i).Cells("FolderPath").Value), CStr(dgvDesignGallery.Rows(i).Cells("GalleryType").Value))
         Next
+        ' Re-reads the list, so that each row shows the number it was just written under.
+        btnRefresh_Click(sender, e)
 
     End Sub
 

@@ -36,7 +36,10 @@ Public Class FillsGallery
                 ' Each entry must split into at least four fields, in the column order Number,
                 ' Description, FolderPath, GalleryType. Fewer fields throws, and the catch below
                 ' stops the loop.
-                dgvFillsGallery.Rows.Add(sEntryArray(0), sEntryArray(1), sEntryArray(2), sEntryArray(3))
+                ' The row holds its values before it is added, as adding it can make it current.
+                Dim dgvr As New DataGridViewRow
+                dgvr.CreateCells(dgvFillsGallery, sEntryArray(0), sEntryArray(1), sEntryArray(2), sEntryArray(3))
+                dgvFillsGallery.Rows.Add(dgvr)
                 iKeycount = iKeycount + 1
                 ' Fills cboRows with 1 to n for Move to Row.
                 cboRows.Items.Add(iKeycount.ToString())
@@ -203,6 +206,8 @@ Public Class FillsGallery
         For x As Integer = 0 To dgvFillsGallery.RowCount - 1
             RWRegistry.SetGallerySubKeys(sKeyPath, x + 1, dgvFillsGallery.Rows(x).Cells("Description").Value, dgvFillsGallery.Rows(x).Cells("FolderPath").Value, dgvFillsGallery.Rows(x).Cells("GalleryType").Value)
         Next
+        ' Re-reads the list, so that each row shows the number it was just written under.
+        btnRefresh_Click(sender, e)
     End Sub
     Private Sub cbxPreview_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbxPreview.CheckedChanged
         If cbxPreview.Checked = False Then

@@ -157,12 +157,13 @@ Public Class RecentFiles
 
         If dgvRecentFiles.SelectedRows.Count > 0 Then
 
-            ' Each pass removes the first selected row, which shrinks the selection, so Item(0) is
-            ' always the next one. The count is fixed once the loop starts.
-            For x As Integer = 0 To Me.dgvRecentFiles.SelectedRows.Count - 1
-                With dgvRecentFiles.SelectedRows.Item(0).Cells("RegPath")
-                    RWRegistry.DeleteKey(.Value(), dgvRecentFiles.SelectedRows.Item(0).Cells("KeyName").Value())
-                    dgvRecentFiles.Rows.Remove(dgvRecentFiles.SelectedRows.Item(0))
+            ' The selected rows are copied first, as removing a row can select another one.
+            Dim aSelected(Me.dgvRecentFiles.SelectedRows.Count - 1) As DataGridViewRow
+            Me.dgvRecentFiles.SelectedRows.CopyTo(aSelected, 0)
+            For Each oRow As DataGridViewRow In aSelected
+                With oRow.Cells("RegPath")
+                    RWRegistry.DeleteKey(.Value(), oRow.Cells("KeyName").Value())
+                    dgvRecentFiles.Rows.Remove(oRow)
                 End With
 
             Next

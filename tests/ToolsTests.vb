@@ -34,14 +34,15 @@ Public Class ToolsTests
         Assert.True(CInt(oDrawing.Cells("FileSize").Value) > 0)
         Assert.IsAssignableFrom(Of Image)(oDrawing.Cells("Thumbnail").Value)
 
+        ' Under Mono, removing a selected row selects the next one.
         oGrid.ClearSelection()
         oGrid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("FileName").Value) = "photo.png").Selected = True
+        oGone.Selected = True
         oWindow.btnRemove.PerformClick()
         Dim sList As String = Pro & "\\Options\\Recent File List"
-        Assert.Equal(3, oGrid.RowCount)
-        Assert.Null(RegValue(sList, "File4"))
-        Assert.Equal({"drawing1.xar", "drawing2.xar", "FILE NOT FOUND"},
-                     {1, 2, 3}.Select(Function(i) CStr(RegValue(sList, "File" & i)).Split("\"c).Last()).OrderBy(Function(s) s).ToArray())
+        Assert.Equal(2, oGrid.RowCount)
+        Assert.Null(RegValue(sList, "File3"))
+        Assert.Equal({"drawing1.xar", "drawing2.xar"}, {1, 2}.Select(Function(i) CStr(RegValue(sList, "File" & i)).Split("\"c).Last()).OrderBy(Function(s) s).ToArray())
     End Sub
 
     <Fact>
@@ -64,33 +65,54 @@ Public Class ToolsTests
         Return oGrid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Description").Value)).ToArray()
     End Function
 
-    ''' <summary>The list is written in grid order: row N becomes gallery N.</summary>
-    Private Shared Sub AssertWrittenInGridOrder(ByVal oGrid As DataGridView, ByVal sKey As String)
-        For i As Integer = 0 To oGrid.RowCount - 1
-            Assert.Equal(oGrid.Rows(i).Cells("Description").Value, RegValue(sKey & "GalleryDescriptions", CStr(i + 1)))
-            Assert.Equal(oGrid.Rows(i).Cells("FolderPath").Value, RegValue(sKey & "Gallery", CStr(i + 1)))
+    ''' <summary>The list is written in grid order (row N becomes gallery N), and the grid then shows the numbers written.</summary>
+    Private Shared Sub AssertWrittenInOrder(ByVal oGrid As DataGridView, ByVal sKey As String, ByVal aOrder() As String)
+        For i As Integer = 0 To aOrder.Length - 1
+            Assert.Equal(aOrder(i), RegValue(sKey & "GalleryDescriptions", CStr(i + 1)))
+        Next
+        For Each oRow As DataGridViewRow In oGrid.Rows
+            Assert.Equal(oRow.Cells("FolderPath").Value, RegValue(sKey & "Gallery", CStr(oRow.Cells(0).Value)))
         Next
     End Sub
 
+    ''' <summary>With Preview remembered, the window lists every gallery and previews the current one.</summary>
     <Fact>
-    Public Sub DesignGalleryListsMovesAndWritesTheGalleries()
-        Dim oWindow = OpenWindow(Of Global.ZalraNor.DesignGallery)(SelectVersion("xtreme pro").DesignClipArtGalleryToolStripMenuItem)
+    Public Sub DesignGalleryListsMovesWritesAndThenRenamesTheGalleries()
+        Global.ZalraNor.My.Settings.PreviewClipart = True
+        Dim oWindow As Global.ZalraNor.DesignGallery = Nothing
+        Assert.Equal(0, Answering(DialogResult.OK, Sub() oWindow = OpenWindow(Of Global.ZalraNor.DesignGallery)(SelectVersion("xtreme pro").DesignClipArtGalleryToolStripMenuItem)))
         Dim oGrid = oWindow.dgvDesignGallery
         Dim aBefore = Descriptions(oGrid)
         Assert.Equal({"Animals", "Buildings", "People"}, aBefore.OrderBy(Function(s) s).ToArray())
-        oWindow.cbxShowThumbs.Checked = True
+        Dim sCurrent As String = CStr(oGrid.SelectedRows(0).Cells("Description").Value).ToLower
+        Assert.Equal({sCurrent & "1.xar", sCurrent & "2.xar"}, oWindow.lstvGallery.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).OrderBy(Function(s) s).ToArray())
         oGrid.CurrentCell = oGrid(0, 0)
-        Dim sFirst As String = aBefore(0).ToLower
-        Assert.Equal({sFirst & "1.xar", sFirst & "2.xar"}, oWindow.lstvGallery.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).OrderBy(Function(s) s).ToArray())
         oWindow.btnMoveDown.PerformClick()
         Assert.Equal({aBefore(1), aBefore(0), aBefore(2)}, Descriptions(oGrid))
         oWindow.btnWrite.PerformClick()
-        AssertWrittenInGridOrder(oGrid, Pro & "\\Gallery\\Clipart")
+        AssertWrittenInOrder(oGrid, Pro & "\\Gallery\\Clipart", {aBefore(1), aBefore(0), aBefore(2)})
+
+        Dim oAnimals = oGrid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("Description").Value) = "Animals")
+        oGrid.CurrentCell = oAnimals.Cells("Description")
+        oGrid.BeginEdit(True)
+        oGrid.EditingControl.Text = "Beasts"
+        Assert.Equal(1, Answering(DialogResult.Yes, Sub() oGrid.EndEdit()))
+        Dim aWritten = {"1", "2", "3"}.Select(Function(n) CStr(RegValue(Pro & "\\Gallery\\ClipartGallery", n)).Split("\"c)(2) & "=" &
+                                                       CStr(RegValue(Pro & "\\Gallery\\ClipartGalleryDescriptions", n))).OrderBy(Function(s) s).ToArray()
+        Assert.Equal({"animals=Beasts", "buildings=Buildings", "people=People"}, aWritten)
+        Dim sInfo As String = File.ReadAllText(Path.Combine(Folder, "clipart", "animals", "XaraInfo", "XaraInfo.txt"))
+        Assert.Contains("Beasts", sInfo)
+        Assert.DoesNotContain("Animals", sInfo)
     End Sub
 
     <Fact>
     Public Sub FillsGalleryMovesARowToTheChosenRowAndWrites()
-        Dim oWindow = OpenWindow(Of Global.ZalraNor.FillsGallery)(SelectVersion("xtreme pro").FillsGalleryToolStripMenuItem)
+        Global.ZalraNor.My.Settings.PreviewFills = True
+        Dim oWindow As Global.ZalraNor.FillsGallery = Nothing
+        Assert.Equal(0, Answering(DialogResult.OK, Sub()
+                                                       oWindow = OpenWindow(Of Global.ZalraNor.FillsGallery)(SelectVersion("xtreme pro").FillsGalleryToolStripMenuItem)
+                                                       oWindow.btnRefresh.PerformClick()
+                                                   End Sub))
         Dim oGrid = oWindow.dgvFillsGallery
         Dim aBefore = Descriptions(oGrid)
         Assert.Equal({"Stone", "Wood"}, aBefore.OrderBy(Function(s) s).ToArray())
@@ -99,22 +121,7 @@ Public Class ToolsTests
         oWindow.btnDoIt.PerformClick()
         Assert.Equal({aBefore(1), aBefore(0)}, Descriptions(oGrid))
         oWindow.btnWrite.PerformClick()
-        AssertWrittenInGridOrder(oGrid, Pro & "\\Gallery\\Fills")
-    End Sub
-
-    <Fact>
-    Public Sub RenamingAGalleryRenamesItInTheRegistryAndItsXaraInfoFile()
-        Dim oWindow = OpenWindow(Of Global.ZalraNor.FillsGallery)(SelectVersion("xtreme pro").FillsGalleryToolStripMenuItem)
-        Dim oGrid = oWindow.dgvFillsGallery
-        Dim oStone = oGrid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("Description").Value) = "Stone")
-        oGrid.CurrentCell = oStone.Cells("Description")
-        oGrid.BeginEdit(True)
-        oGrid.EditingControl.Text = "Marble"
-        Assert.Equal(1, Answering(DialogResult.Yes, Sub() oGrid.EndEdit()))
-        Assert.Equal("Marble", RegValue(Pro & "\\Gallery\\FillsGalleryDescriptions", CStr(oStone.Cells(0).Value)))
-        Dim sInfo As String = File.ReadAllText(Path.Combine(Folder, "fills", "stone", "XaraInfo", "XaraInfo.txt"))
-        Assert.Contains("Marble", sInfo)
-        Assert.DoesNotContain("Stone", sInfo)
+        AssertWrittenInOrder(oGrid, Pro & "\\Gallery\\Fills", {aBefore(1), aBefore(0)})
     End Sub
 
     <Fact>
