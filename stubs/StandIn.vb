@@ -4,8 +4,6 @@
 '                                 (FOLDER in lower case: GetAppPath lower-cases the program's path).
 '   xtreme.exe ARGS               the copy that seed puts beside the templates folder stands in for
 '                                 the Xara program: it appends its arguments to xtreme.log beside it.
-'   XaraStandIn.exe xdg-open ARG  stands in for the desktop's opener (see the xdg-open script):
-'                                 it appends ARG to $HOME/xdg-open.log.
 Public Module StandIn
 
     Public Function Main(ByVal args() As String) As Integer
@@ -14,8 +12,6 @@ Public Module StandIn
             File.AppendAllText(Path.Combine(Path.GetDirectoryName(sSelf), "xtreme.log"), Join(args, " ") & vbLf)
         ElseIf args.Length = 2 AndAlso args(0) = "seed" Then
             Seed(args(1))
-        ElseIf args.Length >= 1 AndAlso args(0) = "xdg-open" Then
-            File.AppendAllText(Path.Combine(Environment.GetEnvironmentVariable("HOME"), "xdg-open.log"), Join(args.Skip(1).ToArray(), " ") & vbLf)
         Else
             Console.Error.WriteLine("usage: XaraStandIn.exe seed FOLDER")
             Return 2
