@@ -12,6 +12,13 @@ Namespace My
             Me.ShutDownStyle = Global.Microsoft.VisualBasic.ApplicationServices.ShutdownMode.AfterMainFormCloses
         End Sub
 
+        ' Mono leaves the border out of an AutoSize label's size, and cuts its text, unless
+        ' compatible text rendering is on: turn it on before the splash screen and main form exist.
+        Protected Overrides Function OnInitialize(ByVal commandLineArgs As Global.System.Collections.ObjectModel.ReadOnlyCollection(Of String)) As Boolean
+            If Environment.OSVersion.Platform = PlatformID.Unix Then Global.System.Windows.Forms.Application.SetCompatibleTextRenderingDefault(True)
+            Return MyBase.OnInitialize(commandLineArgs)
+        End Function
+
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
         Protected Overrides Sub OnCreateMainForm()
             Me.MainForm = Global.ZalraNor.ZalraNor
