@@ -113,6 +113,8 @@ Public Class DesignGallery
                 oDirInfo = New System.IO.DirectoryInfo(sFolder)
                 oItem = Nothing
 
+                ' The list of the gallery shown before is released.
+                If lstvGallery.LargeImageList IsNot Nothing Then lstvGallery.LargeImageList.Dispose()
                 lstvGallery.LargeImageList = imgListImages
                 Try
                     For Each oFileInfo In oDirInfo.GetFiles
@@ -124,7 +126,8 @@ Public Class DesignGallery
 
                             ' The image key and the key passed to Items.Add on the next lines are
                             ' the same string, so each entry finds its icon.
-                            imgListImages.Images.Add(oItem.ToString, bit32)
+                            ' A file with no thumbnail is listed without one.
+                            If bit32 IsNot Nothing Then imgListImages.Images.Add(oItem.ToString, bit32)
 
                             'sSubItem for the FileListView
                             sSubItem = New System.Windows.Forms.ListViewItem.ListViewSubItem() _
@@ -136,6 +139,7 @@ Public Class DesignGallery
                         End If
                     Next
                 Catch ex As Exception
+                    MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Gallery Preview")
                 End Try
             End If
             Cursor = Cursors.Default
@@ -148,6 +152,8 @@ Public Class DesignGallery
         For Each oFile As System.Windows.Forms.ListViewItem In lstvGallery.SelectedItems
             sPath = dgvDesignGallery.SelectedRows(0).Cells("FolderPath").Value
             sFolder = Microsoft.VisualBasic.Left(sPath, InStr(sPath, "XaraInfo") - 2)
+            ' The preview shown before is released.
+            If picThumbnail.Image IsNot Nothing Then picThumbnail.Image.Dispose()
             Try
                 Dim sFullPath As String = sFolder + "\" + oFile.Text
                 ' When this fails, the bitmap reader below is tried instead.
@@ -187,11 +193,11 @@ Public Class DesignGallery
         If intIndex > 0 Then
             dgvDesignGallery.Rows.Remove(moveRow)
             dgvDesignGallery.Rows.Insert(intIndex - 1, moveRow)
-            dgvDesignGallery(0, intIndex - 1).Selected = True
+            dgvDesignGallery.CurrentCell = dgvDesignGallery(0, intIndex - 1)
         Else
             dgvDesignGallery.Rows.Remove(moveRow)
             dgvDesignGallery.Rows.Add(moveRow)
-            dgvDesignGallery(0, dgvDesignGallery.RowCount - 1).Selected = True
+            dgvDesignGallery.CurrentCell = dgvDesignGallery(0, dgvDesignGallery.RowCount - 1)
         End If
         moveup = False
     End Sub
@@ -203,11 +209,11 @@ Public Class DesignGallery
         If intIndex < dgvDesignGallery.Rows.Count - 1 Then
             dgvDesignGallery.Rows.Remove(moveRow)
             dgvDesignGallery.Rows.Insert(intIndex + 1, moveRow)
-            dgvDesignGallery(0, intIndex + 1).Selected = True
+            dgvDesignGallery.CurrentCell = dgvDesignGallery(0, intIndex + 1)
         Else
             dgvDesignGallery.Rows.Remove(moveRow)
             dgvDesignGallery.Rows.Insert(0, moveRow)
-            dgvDesignGallery(0, 0).Selected = True
+            dgvDesignGallery.CurrentCell = dgvDesignGallery(0, 0)
         End If
         movedown = False
     End Sub
@@ -228,8 +234,9 @@ Public Class DesignGallery
     Private Sub btnDoIt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDoIt.Click
         Dim intTo As Integer
 
-        ' The entered number is 1-based, so row 1 inserts at index 0. The text must be a whole
-        ' number for CInt.
+        ' The entered number is 1-based, so row 1 inserts at index 0. Only a listed row number
+        ' moves the row.
+        If Not cboRows.Items.Contains(cboRows.Text) Then Exit Sub
         intTo = CInt(cboRows.Text) - 1
         Dim moveRow As DataGridViewRow = dgvDesignGallery.CurrentRow
         dgvDesignGallery.Rows.Remove(moveRow)

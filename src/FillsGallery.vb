@@ -102,9 +102,11 @@ Public Class FillsGallery
 
                 Dim imgThumbnail As Image
 
+                ' The list of the gallery shown before is released.
+                If lstvFills.LargeImageList IsNot Nothing Then lstvFills.LargeImageList.Dispose()
                 lstvFills.LargeImageList = imgListTree
                 Try
-                    ' Any failure ends the listing without a message and keeps the items already
+                    ' Any failure ends the listing with a message and keeps the items already
                     ' shown.
                     For Each xiFileInfo In di.GetFiles()
                         ' Files whose names contain "_msi" are not listed.
@@ -114,7 +116,8 @@ Public Class FillsGallery
                             ' The image key is the item's ToString text, and the Add below uses
                             ' the same text, so the two lines must stay in step or thumbnails will
                             ' not match.
-                            imgListTree.Images.Add(lstvItem.ToString(), imgThumbnail)
+                            ' A file with no thumbnail is listed without one.
+                            If imgThumbnail IsNot Nothing Then imgListTree.Images.Add(lstvItem.ToString(), imgThumbnail)
                             Dim lstvSubItems(1) As ListViewItem.ListViewSubItem
                             lstvSubItems(0) = New ListViewItem.ListViewSubItem(lstvItem, "File")
                             lstvSubItems(1) = New ListViewItem.ListViewSubItem(lstvItem, xiFileInfo.LastWriteTime.ToShortDateString())
@@ -124,7 +127,7 @@ Public Class FillsGallery
                         End If
                     Next xiFileInfo
                 Catch ex As Exception
-
+                    MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Fills Preview")
                 End Try
             End If
             Me.Cursor = Cursors.Default
@@ -138,6 +141,8 @@ Public Class FillsGallery
             Dim strXIFFilesPath As String
             strFolderPath = dgvFillsGallery.SelectedRows(0).Cells("FolderPath").Value
             strXIFFilesPath = Microsoft.VisualBasic.Left(strFolderPath, InStr(strFolderPath, "XaraInfo") - 2)
+            ' The preview shown before is released.
+            If picPreview.Image IsNot Nothing Then picPreview.Image.Dispose()
             Try
                 foldpath = strXIFFilesPath + "\" + lItem.Text
                 ' If getThumbnail throws, the bitmap thumbnailer is tried instead.
@@ -173,13 +178,13 @@ Public Class FillsGallery
         If iRow > 0 Then
             dgvFillsGallery.Rows.Remove(dgvr)
             dgvFillsGallery.Rows.Insert(iRow - 1, dgvr)
-            ' With FullRowSelect, selecting the cell selects the whole row.
-            dgvFillsGallery(0, iRow - 1).Selected = True
+            ' With FullRowSelect, the current cell's whole row is selected.
+            dgvFillsGallery.CurrentCell = dgvFillsGallery(0, iRow - 1)
 
         Else
             dgvFillsGallery.Rows.Remove(dgvr)
             dgvFillsGallery.Rows.Add(dgvr)
-            dgvFillsGallery(0, dgvFillsGallery.RowCount - 1).Selected = True
+            dgvFillsGallery.CurrentCell = dgvFillsGallery(0, dgvFillsGallery.RowCount - 1)
         End If
         moveup = False
     End Sub
@@ -191,11 +196,11 @@ Public Class FillsGallery
         If iRow < dgvFillsGallery.Rows.Count - 1 Then
             dgvFillsGallery.Rows.Remove(dgvr)
             dgvFillsGallery.Rows.Insert(iRow + 1, dgvr)
-            dgvFillsGallery(0, iRow + 1).Selected = True
+            dgvFillsGallery.CurrentCell = dgvFillsGallery(0, iRow + 1)
         Else
             dgvFillsGallery.Rows.Remove(dgvr)
             dgvFillsGallery.Rows.Insert(0, dgvr)
-            dgvFillsGallery(0, 0).Selected = True
+            dgvFillsGallery.CurrentCell = dgvFillsGallery(0, 0)
         End If
         movedown = False
     End Sub
@@ -231,7 +236,9 @@ Public Class FillsGallery
     End Sub
 
     Private Sub btnDoIt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDoIt.Click
-        ' cboRows lists 1-based numbers, so subtract one to get a grid index.
+        ' cboRows lists 1-based numbers, so subtract one to get a grid index. Only a listed
+        ' number moves the row.
+        If Not cboRows.Items.Contains(cboRows.Text) Then Exit Sub
         Dim iRow As Integer = CInt(cboRows.Text) - 1
         Dim dgvr As DataGridViewRow = dgvFillsGallery.CurrentRow
         dgvFillsGallery.Rows.Remove(dgvr)

@@ -298,12 +298,13 @@ Module RWRegistry
         Try
             ' Checking for the key first returns -1 without raising an exception. A missing
             ' HarderToDock value still converts to 0.
-            If IsNothing(Registry.CurrentUser.OpenSubKey(path1)) = True Then
+            Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(path1)
+            If IsNothing(m_key) = True Then
                 Return -1
             End If
-            Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(path1)
             Dim sop As Integer
             sop = CInt(m_key.GetValue("HarderToDock"))
+            m_key.Close()
             Return CInt(sop)
         Catch ex As Exception
             Return -1
@@ -358,6 +359,7 @@ Module RWRegistry
             m_key.SetValue("GuideLayerRed", aColors(0))
             m_key.SetValue("GuideLayerGreen", aColors(1))
             m_key.SetValue("GuideLayerBlue", aColors(2))
+            m_key.Close()
         Catch ex As Exception
         End Try
     End Sub
@@ -874,6 +876,7 @@ Module RWRegistry
             ' Here a missing value converts to 0, not -1. A missing Attributes key throws and
             ' leaves index 1 at 0.
             aValues(1) = CInt(m_key.GetValue("ForceGeometryFitShapeDrop", Nothing))
+            m_key.Close()
         Catch ex As Exception
             ' Only index 0 flags the failure. Index 0 may already hold a real value that this
             ' overwrites.
@@ -896,6 +899,7 @@ Module RWRegistry
             m_key.Close()
             m_key = Registry.CurrentUser.OpenSubKey(path3, True)
             m_key.SetValue("ForceGeometryFitShapeDrop", sValues(1))
+            m_key.Close()
         Catch ex As Exception
 
         End Try
@@ -913,6 +917,7 @@ Module RWRegistry
             ' CStr accepts either a string or a DWORD value, so a value written in either form
             ' reads back.
             vKey = CStr(m_key.GetValue("Fill Blobs Hit-detect", Nothing))
+            m_key.Close()
             ' In VB a Nothing string compares equal to "", so a missing value and an empty one
             ' both give -1. Text that is not numeric makes CInt throw, which also gives -1.
             If vKey = "" Or vKey = Nothing Then
@@ -934,6 +939,7 @@ Module RWRegistry
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(path2, True)
             ' Stored as a string value, not a DWORD. The getter converts it back.
             m_key.SetValue("Fill Blobs Hit-detect", sValue.ToString)
+            m_key.Close()
         Catch ex As Exception
 
         End Try
@@ -949,6 +955,7 @@ Module RWRegistry
         Try
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(path1)
             vKey = CStr(m_key.GetValue("Freehand end Hit-detect", Nothing))
+            m_key.Close()
             If vKey = "" Or vKey = Nothing Then
                 Return -1
             Else
@@ -967,6 +974,7 @@ Module RWRegistry
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(path2, True)
             ' Stored as text, matching how the getter reads it.
             m_key.SetValue("Freehand end Hit-detect", sValue.ToString)
+            m_key.Close()
         Catch ex As Exception
 
         End Try
@@ -981,6 +989,7 @@ Module RWRegistry
         Try
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(path1)
             vVal = m_key.GetValue(sValue, Nothing)
+            m_key.Close()
         Catch e As AccessViolationException
             MsgBox(e.Message, MsgBoxStyle.Exclamation, "Access Violation Error in GetRegistryEntry")
         Catch e As Security.SecurityException
@@ -1000,6 +1009,7 @@ Module RWRegistry
         Try
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(label)
             vKey = CStr(m_key.GetValue("CreateBitmapDPI", Nothing))
+            m_key.Close()
             If vKey = "" Or vKey = Nothing Then
                 Return -1
             Else
@@ -1017,6 +1027,7 @@ Module RWRegistry
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(label, True)
             ' Stored as a string value. The getter returns -1 for empty or non-numeric text.
             m_key.SetValue("CreateBitmapDPI", sValue.ToString)
+            m_key.Close()
         Catch ex As Exception
         End Try
     End Sub
@@ -1032,6 +1043,7 @@ Module RWRegistry
             ' The backslash is part of a single value name inside the Filters key. It does not
             ' address a subkey.
             vKey = CStr(m_key.GetValue("ExportJPEG\Compression", Nothing))
+            m_key.Close()
             If vKey = "" Or vKey = Nothing Then
                 Return -1
             Else
@@ -1051,6 +1063,7 @@ Module RWRegistry
             ' Writes the value named "ExportJPEG\Compression" directly in Filters, matching the
             ' getter.
             m_key.SetValue("ExportJPEG\Compression", sValue.ToString)
+            m_key.Close()
         Catch ex As Exception
         End Try
     End Sub
@@ -1062,6 +1075,7 @@ Module RWRegistry
         Try
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(label)
             Dim vKey As String = CStr(m_key.GetValue("TransparencyBecomesCurrent", Nothing))
+            m_key.Close()
             If vKey = "" Or vKey = Nothing Then
                 Return -1
             Else
@@ -1080,6 +1094,7 @@ Module RWRegistry
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(label, True)
             ' Stored as a DWORD, while the getter reads it through CStr. Either form reads back.
             m_key.SetValue("TransparencyBecomesCurrent", sValue)
+            m_key.Close()
         Catch ex As Exception
         End Try
 
@@ -1092,6 +1107,7 @@ Module RWRegistry
         Try
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(label)
             Dim vKey As String = CStr(m_key.GetValue("ArrowScale1", Nothing))
+            m_key.Close()
             If vKey = "" Or vKey = Nothing Then
                 Return -1
             Else
@@ -1109,6 +1125,7 @@ Module RWRegistry
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(label, True)
             ' Stored as text. The four arrow scale values all use this form.
             m_key.SetValue("ArrowScale1", sValue.ToString)
+            m_key.Close()
         Catch ex As Exception
         End Try
 
@@ -1121,6 +1138,7 @@ Module RWRegistry
         Try
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(label)
             Dim vKey As String = CStr(m_key.GetValue("ArrowScale2", Nothing))
+            m_key.Close()
             If vKey = "" Or vKey = Nothing Then
                 Return -1
             Else
@@ -1136,6 +1154,7 @@ Module RWRegistry
         Try
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(label, True)
             m_key.SetValue("ArrowScale2", sValue.ToString)
+            m_key.Close()
         Catch ex As Exception
         End Try
     End Sub
@@ -1147,6 +1166,7 @@ Module RWRegistry
         Try
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(label)
             Dim vKey As String = CStr(m_key.GetValue("ArrowScale3", Nothing))
+            m_key.Close()
             If vKey = "" Or vKey = Nothing Then
                 Return -1
             Else
@@ -1162,6 +1182,7 @@ Module RWRegistry
         Try
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(label, True)
             m_key.SetValue("ArrowScale3", sValue.ToString)
+            m_key.Close()
         Catch ex As Exception
         End Try
 
@@ -1174,6 +1195,7 @@ Module RWRegistry
         Try
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(label)
             Dim vKey As String = CStr(m_key.GetValue("ArrowScale4", Nothing))
+            m_key.Close()
             If vKey = "" Or vKey = Nothing Then
                 Return -1
             Else
@@ -1190,6 +1212,7 @@ Module RWRegistry
         Try
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(label, True)
             m_key.SetValue("ArrowScale4", sValue.ToString)
+            m_key.Close()
         Catch ex As Exception
         End Try
     End Sub
@@ -1202,6 +1225,7 @@ Module RWRegistry
         Try
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(label)
             Dim vKey As String = CStr(m_key.GetValue("UseSmartQuotes", Nothing))
+            m_key.Close()
             If vKey = "" Or vKey = Nothing Then
                 Return -1
             Else
@@ -1219,6 +1243,7 @@ Module RWRegistry
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(label, True)
             ' Stored as a DWORD. The getter accepts both string and DWORD.
             m_key.SetValue("UseSmartQuotes", sValue)
+            m_key.Close()
         Catch ex As Exception
 
         End Try
@@ -1232,6 +1257,7 @@ Module RWRegistry
         Try
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(label)
             Dim vKey As String = CStr(m_key.GetValue("FTPConnectionType", Nothing))
+            m_key.Close()
             If vKey = "" Or vKey = Nothing Then
                 Return -1
             Else
@@ -1249,6 +1275,7 @@ Module RWRegistry
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(label, True)
             ' Stored as a DWORD, unlike the timeout values, which are strings.
             m_key.SetValue("FTPConnectionType", sValue)
+            m_key.Close()
         Catch ex As Exception
 
         End Try
@@ -1263,6 +1290,7 @@ Module RWRegistry
         Try
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(label)
             Dim vKey As String = CStr(m_key.GetValue("FTPConnectTimeout", Nothing))
+            m_key.Close()
             If vKey = "" Or vKey = Nothing Then
                 Return -1
             Else
@@ -1286,6 +1314,7 @@ Module RWRegistry
         Try
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(label, True)
             m_key.SetValue("FTPConnectTimeout", sVal)
+            m_key.Close()
         Catch ex As Exception
         End Try
     End Sub
@@ -1299,6 +1328,7 @@ Module RWRegistry
         Try
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(label)
             Dim vKey As String = CStr(m_key.GetValue("FTPConnectRetries", Nothing))
+            m_key.Close()
             If vKey = "" Or vKey = Nothing Then
                 Return -1
             Else
@@ -1317,6 +1347,7 @@ Module RWRegistry
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(label, True)
             ' Stored as text with no scaling, unlike the timeouts.
             m_key.SetValue("FTPConnectRetries", sVal)
+            m_key.Close()
         Catch ex As Exception
         End Try
     End Sub
@@ -1330,6 +1361,7 @@ Module RWRegistry
         Try
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(label)
             Dim vKey As String = CStr(m_key.GetValue("FTPSendTimeout", Nothing))
+            m_key.Close()
             If vKey = "" Or vKey = Nothing Then
                 Return -1
             Else
@@ -1351,6 +1383,7 @@ Module RWRegistry
         Try
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(label, True)
             m_key.SetValue("FTPSendTimeout", sVal)
+            m_key.Close()
         Catch ex As Exception
         End Try
     End Sub
@@ -1364,6 +1397,7 @@ Module RWRegistry
         Try
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(label)
             Dim vKey As String = CStr(m_key.GetValue("FTPDataSendTimeout", Nothing))
+            m_key.Close()
             If vKey = "" Or vKey = Nothing Then
                 Return -1
             Else
@@ -1386,6 +1420,7 @@ Module RWRegistry
         Try
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(label, True)
             m_key.SetValue("FTPDataSendTimeout", sVal)
+            m_key.Close()
         Catch ex As Exception
         End Try
     End Sub
@@ -1400,6 +1435,7 @@ Module RWRegistry
         Try
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(label)
             Dim vKey As String = CStr(m_key.GetValue("FTPPutFileAttempts", Nothing))
+            m_key.Close()
             If vKey = "" Or vKey = Nothing Then
                 Return -1
             Else
@@ -1419,6 +1455,7 @@ Module RWRegistry
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(label, True)
             ' Stored as text with no scaling.
             m_key.SetValue("FTPPutFileAttempts", sVal)
+            m_key.Close()
         Catch ex As Exception
         End Try
     End Sub
@@ -1433,6 +1470,7 @@ Module RWRegistry
         Try
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(label)
             Dim vKey As String = CStr(m_key.GetValue("FTPReceiveTimeout", Nothing))
+            m_key.Close()
             If vKey = "" Or vKey = Nothing Then
                 Return -1
             Else
@@ -1454,6 +1492,7 @@ Module RWRegistry
         Try
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(label, True)
             m_key.SetValue("FTPReceiveTimeout", sVal)
+            m_key.Close()
         Catch ex As Exception
         End Try
     End Sub
@@ -1464,6 +1503,7 @@ Module RWRegistry
         Try
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(label)
             Dim vKey As String = CStr(m_key.GetValue("FTPDataReceiveTimeout", Nothing))
+            m_key.Close()
             If vKey = "" Or vKey = Nothing Then
                 Return -1
             Else
@@ -1484,6 +1524,7 @@ Module RWRegistry
         Try
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(label, True)
             m_key.SetValue("FTPDataReceiveTimeout", sVal)
+            m_key.Close()
         Catch ex As Exception
         End Try
     End Sub
@@ -1496,6 +1537,7 @@ Module RWRegistry
         Try
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(label)
             Dim vKey As String = CStr(m_key.GetValue("FTPTrace", Nothing))
+            m_key.Close()
             If vKey = "" Or vKey = Nothing Then
                 Return -1
             Else
@@ -1514,6 +1556,7 @@ Module RWRegistry
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(label, True)
             ' Stored as a DWORD.
             m_key.SetValue("FTPTrace", sVal)
+            m_key.Close()
         Catch ex As Exception
         End Try
     End Sub
@@ -1525,6 +1568,7 @@ Module RWRegistry
         Try
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(label)
             Dim vKey As String = CStr(m_key.GetValue("PopupMenu", Nothing))
+            m_key.Close()
             If vKey = "" Or vKey = Nothing Then
                 Return -1
             Else
@@ -1540,6 +1584,7 @@ Module RWRegistry
         Try
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(label, True)
             m_key.SetValue("PopupMenu", sValue)
+            m_key.Close()
         Catch ex As Exception
         End Try
     End Sub
@@ -1550,6 +1595,7 @@ Module RWRegistry
         Try
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(label)
             Dim vKey As String = CStr(m_key.GetValue("ResizeToPixelSize", Nothing))
+            m_key.Close()
             If vKey = "" Or vKey = Nothing Then
                 Return -1
             Else
@@ -1565,6 +1611,7 @@ Module RWRegistry
         Try
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(label, True)
             m_key.SetValue("ResizeToPixelSize", sValue)
+            m_key.Close()
         Catch ex As Exception
         End Try
 
@@ -1578,6 +1625,7 @@ Module RWRegistry
         Try
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(label)
             Dim vKey As String = CStr(m_key.GetValue("MaxImportPixelSize", Nothing))
+            m_key.Close()
             If vKey = "" Or vKey = Nothing Then
                 Return -1
             Else
@@ -1594,6 +1642,7 @@ Module RWRegistry
         Try
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(label, True)
             m_key.SetValue("MaxImportPixelSize", sValue)
+            m_key.Close()
         Catch ex As Exception
         End Try
 
@@ -1607,6 +1656,7 @@ Module RWRegistry
         Try
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(label)
             Dim vKey As String = CStr(m_key.GetValue("Colour", Nothing))
+            m_key.Close()
             If vKey = "" Or vKey = Nothing Then
                 Return -1
             Else
@@ -1623,6 +1673,7 @@ Module RWRegistry
         Try
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(label, True)
             m_key.SetValue("Colour", sValue)
+            m_key.Close()
         Catch ex As Exception
         End Try
     End Sub
@@ -1635,6 +1686,7 @@ Module RWRegistry
         Try
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(label)
             Dim vKey As String = CStr(m_key.GetValue("Transparency", Nothing))
+            m_key.Close()
             If vKey = "" Or vKey = Nothing Then
                 Return -1
             Else
@@ -1651,6 +1703,7 @@ Module RWRegistry
         Try
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(label, True)
             m_key.SetValue("Transparency", sValue)
+            m_key.Close()
         Catch ex As Exception
         End Try
     End Sub
@@ -1683,6 +1736,7 @@ Module RWRegistry
         Try
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(label)
             Dim vKey As String = CStr(m_key.GetValue("AutoDeselectFreehand", Nothing))
+            m_key.Close()
             If vKey = "" Or vKey = Nothing Then
                 Return -1
             Else
@@ -1699,6 +1753,7 @@ Module RWRegistry
         Try
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(label, True)
             m_key.SetValue("AutoDeselectFreehand", sValue)
+            m_key.Close()
         Catch ex As Exception
         End Try
     End Sub
@@ -1710,6 +1765,7 @@ Module RWRegistry
         Try
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(label)
             Dim vKey As String = CStr(m_key.GetValue("AutoJoinDelay", Nothing))
+            m_key.Close()
             If vKey = "" Or vKey = Nothing Then
                 Return -1
             Else
@@ -1726,6 +1782,7 @@ Module RWRegistry
         Try
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(label, True)
             m_key.SetValue("AutoJoinDelay", sValue)
+            m_key.Close()
         Catch ex As Exception
         End Try
     End Sub
@@ -1737,6 +1794,7 @@ Module RWRegistry
         Try
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(label)
             Dim vKey As String = CStr(m_key.GetValue("FreehandPtrCrosshair", Nothing))
+            m_key.Close()
             If vKey = "" Or vKey = Nothing Then
                 Return -1
             Else
@@ -1753,6 +1811,7 @@ Module RWRegistry
         Try
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(label, True)
             m_key.SetValue("FreehandPtrCrosshair", sValue)
+            m_key.Close()
         Catch ex As Exception
         End Try
     End Sub
@@ -1776,6 +1835,7 @@ Module RWRegistry
         Try
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(label)
             sEXENAME = CStr(m_key.GetValue("DefaultDrawingFile", Nothing))
+            m_key.Close()
 
             ' Lowercasing makes the "\templates" search and the later "\xtreme.exe" replacements
             ' case-insensitive with respect to the stored value.
@@ -1813,6 +1873,7 @@ Module RWRegistry
         Try
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(path1)
             vKey = CStr(m_key.GetValue("DeactivationColor", Nothing))
+            m_key.Close()
             If vKey = "" Or vKey = Nothing Then
                 Return -1
             Else
@@ -1828,6 +1889,7 @@ Module RWRegistry
         Try
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(path1, True)
             m_key.SetValue("DeactivationColor", sValue)
+            m_key.Close()
         Catch ex As Exception
         End Try
     End Sub
@@ -1841,6 +1903,7 @@ Module RWRegistry
             ' There is no Nothing check. A missing SelectionColor converts to 0, and -1 means the
             ' key could not be opened.
             vKey = CInt(m_key.GetValue("SelectionColor", Nothing))
+            m_key.Close()
         Catch ex As Exception
             vKey = -1
         End Try
@@ -1851,6 +1914,7 @@ Module RWRegistry
         Try
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(path1, True)
             m_key.SetValue("SelectionColor", sValue)
+            m_key.Close()
         Catch ex As Exception
         End Try
     End Sub
@@ -1862,6 +1926,7 @@ Module RWRegistry
         Try
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(path1)
             vKey = CStr(m_key.GetValue("StripeColor", Nothing))
+            m_key.Close()
             If vKey = "" Or vKey = Nothing Then
                 Return -1
             Else
@@ -1879,6 +1944,7 @@ Module RWRegistry
         Try
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(path1, True)
             m_key.SetValue("StripeColor", sValue)
+            m_key.Close()
         Catch ex As Exception
         End Try
     End Sub
@@ -1926,7 +1992,7 @@ Module RWRegistry
         Dim path1 As String = Path & "\\Options\\Recent File List"
         Try
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(path1, True)
-            m_key.CreateSubKey(sKey)
+            m_key.CreateSubKey(sKey).Close()
             ' The recent file is stored as the value sKey = sValue, which GetROList reads back
             ' through the value names.
             m_key.SetValue(sKey, sValue)

@@ -70,10 +70,11 @@ Public Class RecentFiles
 
             Catch ex As Exception
                 ' Not-found rows get a 1900 date and size 0, and no image is passed, so the
-                ' Thumbnail cell stays empty.
+                ' Thumbnail cell stays empty. The path cell's Tag keeps the path for reSequence.
                 dgvRecentFiles.Rows.Add(nRowCount, sFN, CDate("01/01/1900"), "FILE NOT FOUND", 0, sAppToRun, _
                                                                                                                     sPath, sKey)
                 dgvRecentFiles.Rows(dgvRecentFiles.RowCount - 1).DefaultCellStyle.ForeColor = Color.Red
+                dgvRecentFiles.Rows(dgvRecentFiles.RowCount - 1).Cells("FilePath").Tag = sSettings
             End Try
 
         Next
@@ -110,6 +111,7 @@ Public Class RecentFiles
         ' or
         'The associated version of XaRa.exe as identified by 
         'ZalraNor in the Add\Delete .xar  tab
+        If dgvRecentFiles.SelectedRows.Count = 0 Then Exit Sub
         Dim sFile As String = dgvRecentFiles.SelectedCells.Item(3).Value.ToString()
 
         If cbxOpenWith.Checked = True Then
@@ -223,7 +225,7 @@ Public Class RecentFiles
             For Each row As DataGridViewRow In dgvRecentFiles.Rows
 
                 With row.Cells("RegPath")
-                    RWRegistry.CreateKey(.Value(), "File" & nRes, row.Cells("FilePath").Value())
+                    RWRegistry.CreateKey(.Value(), "File" & nRes, If(row.Cells("FilePath").Tag, row.Cells("FilePath").Value()))
                 End With
 
                 nRes = nRes + 1
@@ -249,9 +251,9 @@ Public Class RecentFiles
         Const TEXT_TERMINATOR As String = "££" + vbCrLf
 
         Dim RawBinaryData As BinaryReader
-        ' Opened outside the Try, so a missing or locked file throws to the caller. In BuildGrid
-        ' that makes the row show as not found.
-        RawBinaryData = New BinaryReader(File.Open(sFilePath, FileMode.Open))
+        ' Opened outside the Try, so a missing or unreadable file throws to the caller. In
+        ' BuildGrid that makes the row show as not found.
+        RawBinaryData = New BinaryReader(File.Open(sFilePath, FileMode.Open, FileAccess.Read, FileShare.ReadWrite))
 
         Try
 

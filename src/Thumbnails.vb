@@ -11,7 +11,7 @@ Module Thumbnails
         Dim thmbMarker As String = "££" & vbCrLf
 
 
-        Dim br As New BinaryReader(File.Open(sFilePath, FileMode.Open))
+        Dim br As New BinaryReader(File.Open(sFilePath, FileMode.Open, FileAccess.Read, FileShare.ReadWrite))
         Try
             Dim mark As String = New String(br.ReadChars(4))
             Dim xmlNumber() As Byte = br.ReadBytes(4)
@@ -90,6 +90,8 @@ Module Thumbnails
 
 
             thumbImage = img.GetThumbnailImage(newwidthInt, newheightInt, ThumbnailCallBack(), IntPtr.Zero)
+            ' The thumbnail is a copy, so the full-size image is released along with its file.
+            img.Dispose()
             Return thumbImage
         Catch ex As Exception
         End Try

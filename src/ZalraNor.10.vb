@@ -178,6 +178,7 @@ Partial Public Class ZalraNor
                 defaultColor = Drawing.Color.FromArgb(255, newColor.R, newColor.G, newColor.B)
                 btnDeactivationColor.BackColor = defaultColor
             End If
+            k_Control_Active = False
         End If
     End Sub
     Private Sub btnSelectionColor_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles btnSelectionColor.KeyUp
@@ -192,6 +193,7 @@ Partial Public Class ZalraNor
                 defaultColor = Drawing.Color.FromArgb(255, newColor.R, newColor.G, newColor.B)
                 btnSelectionColor.BackColor = defaultColor
             End If
+            k_Control_Active = False
         End If
     End Sub
 
@@ -207,6 +209,7 @@ Partial Public Class ZalraNor
                 defaultColor = Drawing.Color.FromArgb(255, newColor.R, newColor.G, newColor.B)
                 btnStripeColor.BackColor = defaultColor
             End If
+            k_Control_Active = False
         End If
     End Sub
     ' set default value for these properties when buttons are right clicked. -----------------------------------------------

@@ -200,6 +200,7 @@ Partial Public Class ZalraNor
                 btnColour.BackColor = Color.Red
 
             End If
+            k_Control_Active = False
         End If
     End Sub
     Private Sub btnColour_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles btnColour.MouseUp
@@ -284,6 +285,7 @@ Partial Public Class ZalraNor
                 TheSelNode.Tag = Temp
                 nFillBlobHitDetect.Value = 4
             End If
+            k_Control_Active = False
         End If
     End Sub
     Private Sub nFillBlobHitDetect_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles nFillBlobHitDetect.MouseUp
@@ -339,6 +341,7 @@ Partial Public Class ZalraNor
                 TheSelNode.Tag = Temp
                 nFreehandEndHitDetect.Value = 12
             End If
+            k_Control_Active = False
         End If
     End Sub
     Private Sub nFreehandEndHitDetect_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles nFreehandEndHitDetect.MouseUp

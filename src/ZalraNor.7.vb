@@ -673,6 +673,7 @@ Partial Public Class ZalraNor
                 ' write.
                 nFTPConnectRetries.Value = 2
             End If
+            k_Control_Active = False
         End If
     End Sub
 
@@ -744,6 +745,7 @@ Partial Public Class ZalraNor
                 nCurNode.Tag = Path
                 nFTPConnectTimeout.Value = 2
             End If
+            k_Control_Active = False
         End If
     End Sub
 
@@ -819,6 +821,7 @@ Partial Public Class ZalraNor
                 ' value.
                 nFTPDataReceiveTimeout.Value = CType(1, Decimal)
             End If
+            k_Control_Active = False
         End If
     End Sub
 

@@ -57,8 +57,8 @@ Partial Public Class ZalraNor
             Call RWRegistry.SetFTPDataSendTimeout(TmpTag, Me.nFTPDataSendTimeout.Value)
             TreeView1.SelectedNode.Tag = TmpTag
         End If
-        ' The flag is not cleared here, unlike the checkbox and size handlers. Its next value
-        ' comes from the next key event.
+        ' The flag is cleared after the prompt, as in the checkbox and size handlers, because the
+        ' prompt can take the Ctrl release.
         If e.KeyCode = Keys.Enter And Me.k_Control_Active = True Then
             Dim result As MsgBoxResult = MsgBox("Are you sure you want to" & vbCr & "set FTP Data Send Timeout to Default?", MsgBoxStyle.Critical Or MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "WARNING: FTP Data Send Timeout")
 
@@ -68,6 +68,7 @@ Partial Public Class ZalraNor
                 TreeView1.SelectedNode.Tag = TmpTag
                 Me.nFTPDataSendTimeout.Value = 1
             End If
+            Me.k_Control_Active = False
         End If
     End Sub
 
@@ -119,6 +120,7 @@ Partial Public Class ZalraNor
                 TreeView1.SelectedNode.Tag = TmpTag
                 Me.nFTPPutFileAttempts.Value = 3
             End If
+            Me.k_Control_Active = False
         End If
     End Sub
 
@@ -168,6 +170,7 @@ Partial Public Class ZalraNor
                 TreeView1.SelectedNode.Tag = TmpTag
                 Me.nFTPReceiveTimeout.Value = 1
             End If
+            Me.k_Control_Active = False
         End If
     End Sub
 
@@ -216,6 +219,7 @@ Partial Public Class ZalraNor
                 TreeView1.SelectedNode.Tag = TmpTag
                 Me.nFTPSendTimeout.Value = 1
             End If
+            Me.k_Control_Active = False
         End If
     End Sub
 
@@ -406,10 +410,10 @@ Partial Public Class ZalraNor
         Dim TmpTag As String
 
         Set_Control_Active_State(e)
-        If e.KeyCode = Keys.Enter And Me.k_Control_Active = False Then
+        ' Empty or non-numeric text is not saved. A fractional entry is rounded to even, so
+        ' "500.5" saves 500 and "501.5" saves 502.
+        If e.KeyCode = Keys.Enter And Me.k_Control_Active = False And IsNumeric(Me.cboMaxImportPixelSize.Text) Then
             TmpTag = TreeView1.SelectedNode.Tag
-            ' CInt throws on empty or non-numeric text, or on a value beyond Int32. A fractional
-            ' entry is rounded to even, so "500.5" saves 500 and "501.5" saves 502.
             Call RWRegistry.SetMaxImportPixelSize(TmpTag, CInt(Me.cboMaxImportPixelSize.Text))
             TreeView1.SelectedNode.Tag = TmpTag
         End If
@@ -449,9 +453,9 @@ Partial Public Class ZalraNor
         Dim TmpTag As String
 
         TmpTag = TreeView1.SelectedNode.Tag
-        ' This runs on every index change, so Text must already convert with CInt here, as in the
-        ' Enter save.
-        Call RWRegistry.SetMaxImportPixelSize(TmpTag, CInt(Me.cboMaxImportPixelSize.Text))
+        ' This also runs when the box is blanked for a version without the setting, which saves
+        ' nothing, as in the Enter save.
+        If IsNumeric(Me.cboMaxImportPixelSize.Text) Then Call RWRegistry.SetMaxImportPixelSize(TmpTag, CInt(Me.cboMaxImportPixelSize.Text))
         TreeView1.SelectedNode.Tag = TmpTag
     End Sub
 

@@ -199,6 +199,7 @@ Partial Public Class ZalraNor
                 treeNode.Tag = tmpstr
                 nAutoJoinDelay.Value = 500
             End If
+            k_Control_Active = False
         End If
     End Sub
     Private Sub nAutoJoinDelay_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles nAutoJoinDelay.MouseUp
@@ -350,6 +351,7 @@ Partial Public Class ZalraNor
                 treeNode.Tag = tmpstr
                 nExportJPEGCompression.Value = 75
             End If
+            k_Control_Active = False
         End If
     End Sub
     Private Sub nExportJPEGCompression_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles nExportJPEGCompression.MouseUp

@@ -20,11 +20,15 @@ Module updateXaraInfotxt
 
             Dim updateDesc As String = Replace(txtContents, oldDescription, newDescription)
 
-            File.Delete(FilePath)
+            ' Written beside the file first, so the file is only replaced once the new text is
+            ' complete.
+            Using sw As StreamWriter = New StreamWriter(FilePath & ".new")
+                sw.Write(updateDesc)
+                sw.Close()
+            End Using
 
-            Dim sw As StreamWriter = New StreamWriter(FilePath)
-            sw.Write(updateDesc)
-            sw.Close()
+            File.Delete(FilePath)
+            File.Move(FilePath & ".new", FilePath)
 
 
         Catch ex As Exception

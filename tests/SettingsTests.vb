@@ -55,6 +55,14 @@ Public Class SettingsTests
         Raise(f.nFillBlobHitDetect, "OnKeyDown", New KeyEventArgs(Keys.ControlKey Or Keys.Control))
         Assert.Equal(1, Answering(DialogResult.Yes, Sub() Raise(TextBoxOf(f.nFillBlobHitDetect), "OnKeyUp", New KeyEventArgs(Keys.Enter Or Keys.Control))))
         Assert.Equal({4D, "4"}, {f.nFillBlobHitDetect.Value, RegValue(ProOptions & "Selection Blob Sizes", "Fill Blobs Hit-detect")})
+        ' The reset prompt takes the Ctrl release, so the next plain Enter stores what is typed.
+        For Each oBox As NumericUpDown In {f.nFillBlobHitDetect, f.nFreehandEndHitDetect}
+            Raise(oBox, "OnKeyDown", New KeyEventArgs(Keys.ControlKey Or Keys.Control))
+            Answering(DialogResult.No, Sub() Raise(TextBoxOf(oBox), "OnKeyUp", New KeyEventArgs(Keys.Enter Or Keys.Control)))
+            TextBoxOf(oBox).Text = "6"
+            Assert.Equal(0, Answering(DialogResult.No, Sub() Raise(TextBoxOf(oBox), "OnKeyUp", EnterKey)))
+        Next
+        Assert.Equal({"6", "6"}, {RegValue(ProOptions & "Selection Blob Sizes", "Fill Blobs Hit-detect"), RegValue(ProOptions & "Selection Blob Sizes", "Freehand end Hit-detect")})
         Assert.False(SelectVersion("xarax").gbMSSelectedBlobs.Enabled)
         Assert.False(f.nFTPConnectRetries.Enabled)
     End Sub
@@ -73,6 +81,10 @@ Public Class SettingsTests
         Dim f = SelectVersion("xtreme pro")
         f.cbCreateBitmapDPI.SelectedIndex = f.cbCreateBitmapDPI.FindStringExact("300")
         Assert.Equal("300", RegValue(ProOptions & "Filters", "CreateBitmapDPI"))
+        ' Enter on a pixel size that is no number stores nothing.
+        f.cboMaxImportPixelSize.Text = "abc"
+        Raise(f.cboMaxImportPixelSize, "OnKeyUp", EnterKey)
+        Assert.Equal("800", RegValue(ProOptions & "Filters", "MaxImportPixelSize"))
         Assert.False(SelectVersion("xarax").nExportJPEGCompression.Enabled)
     End Sub
 

@@ -24,8 +24,12 @@ Public Class ToolsTests
 
     <Fact>
     Public Sub RecentFilesListsTheFilesAndRenumbersWhatIsLeft()
+        ' A file that another program holds open is still listed.
+        Dim oOther As FileStream = File.Open(Path.Combine(Folder, "recent", "drawing1.xar"), FileMode.Open, FileAccess.Read, FileShare.Read)
         Dim oWindow = OpenWindow(Of Global.ZalraNor.RecentFiles)(SelectVersion("xtreme pro").RecentlyOpenedFilesToolStripMenuItem)
         Dim oGrid = oWindow.dgvRecentFiles
+        ' Write List keeps the path of a file that is not found.
+        oWindow.btnWriteList.PerformClick()
         Dim aNames = oGrid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("FileName").Value)).ToArray()
         Assert.Equal({"drawing1.xar", "drawing2.xar", "gone.xar", "photo.png"}, aNames.OrderBy(Function(s) s).ToArray())
         Dim oGone = oGrid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("FileName").Value) = "gone.xar")
@@ -33,6 +37,7 @@ Public Class ToolsTests
         Dim oDrawing = oGrid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("FileName").Value) = "drawing1.xar")
         Assert.True(CInt(oDrawing.Cells("FileSize").Value) > 0)
         Assert.IsAssignableFrom(Of Image)(oDrawing.Cells("Thumbnail").Value)
+        oOther.Close()
 
         ' Under Mono, removing a selected row selects the next one.
         oGrid.ClearSelection()
@@ -48,6 +53,8 @@ Public Class ToolsTests
     <Fact>
     Public Sub RecentFileOpensInXaraOrInItsDefaultProgram()
         Dim oWindow = OpenWindow(Of Global.ZalraNor.RecentFiles)(SelectVersion("xtreme pro").RecentlyOpenedFilesToolStripMenuItem)
+        ' With no row selected, a double-click opens nothing.
+        Raise(oWindow.dgvRecentFiles, "OnDoubleClick", EventArgs.Empty)
         Dim oRow = oWindow.dgvRecentFiles.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("FileName").Value) = "drawing1.xar")
         oWindow.dgvRecentFiles.ClearSelection()
         oRow.Selected = True
@@ -80,14 +87,21 @@ Public Class ToolsTests
     Public Sub DesignGalleryListsMovesWritesAndThenRenamesTheGalleries()
         Global.ZalraNor.My.Settings.PreviewClipart = True
         Dim oWindow As Global.ZalraNor.DesignGallery = Nothing
+        ' Files that another program holds open are still previewed.
+        Dim aOther = Directory.GetFiles(Path.Combine(Folder, "clipart"), "*.xar", SearchOption.AllDirectories).Select(Function(s) File.Open(s, FileMode.Open, FileAccess.Read, FileShare.Read)).ToArray()
         Assert.Equal(0, Answering(DialogResult.OK, Sub() oWindow = OpenWindow(Of Global.ZalraNor.DesignGallery)(SelectVersion("xtreme pro").DesignClipArtGalleryToolStripMenuItem)))
         Dim oGrid = oWindow.dgvDesignGallery
         Dim aBefore = Descriptions(oGrid)
         Assert.Equal({"Animals", "Buildings", "People"}, aBefore.OrderBy(Function(s) s).ToArray())
         Dim sCurrent As String = CStr(oGrid.SelectedRows(0).Cells("Description").Value).ToLower
         Assert.Equal({sCurrent & "1.xar", sCurrent & "2.xar"}, oWindow.lstvGallery.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).OrderBy(Function(s) s).ToArray())
+        Array.ForEach(aOther, Sub(s) s.Close())
+        ' Each click moves the row that the last move highlighted.
         oGrid.CurrentCell = oGrid(0, 0)
         oWindow.btnMoveDown.PerformClick()
+        oWindow.btnMoveDown.PerformClick()
+        Assert.Equal({aBefore(1), aBefore(2), aBefore(0)}, Descriptions(oGrid))
+        oWindow.btnMoveUp.PerformClick()
         Assert.Equal({aBefore(1), aBefore(0), aBefore(2)}, Descriptions(oGrid))
         oWindow.btnWrite.PerformClick()
         AssertWrittenInOrder(oGrid, Pro & "\\Gallery\\Clipart", {aBefore(1), aBefore(0), aBefore(2)})
@@ -117,6 +131,9 @@ Public Class ToolsTests
         Dim aBefore = Descriptions(oGrid)
         Assert.Equal({"Stone", "Wood"}, aBefore.OrderBy(Function(s) s).ToArray())
         oGrid.CurrentCell = oGrid(0, 0)
+        ' With no row number chosen, nothing moves.
+        oWindow.btnDoIt.PerformClick()
+        Assert.Equal(aBefore, Descriptions(oGrid))
         oWindow.cboRows.Text = "2"
         oWindow.btnDoIt.PerformClick()
         Assert.Equal({aBefore(1), aBefore(0)}, Descriptions(oGrid))
