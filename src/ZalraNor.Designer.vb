@@ -1,6 +1,8 @@
 Partial Class ZalraNor
     Inherits System.Windows.Forms.Form
 
+#Region "Windows Form Designer generated code "
+
     Friend WithEvents GuideLayerColour As System.Windows.Forms.ColorDialog
     Friend WithEvents gbVersion As System.Windows.Forms.GroupBox
     Friend WithEvents lblIniVersion As System.Windows.Forms.Label
@@ -33,4 +35,142 @@ Partial Class ZalraNor
     Friend WithEvents cbCreateCusp As System.Windows.Forms.CheckBox
     Friend WithEvents cbCreateCurve As System.Windows.Forms.CheckBox
     Friend WithEvents lblGuidesColor As System.Windows.Forms.Label
+    Friend WithEvents btnColour As System.Windows.Forms.Button
+    Friend WithEvents cbListSubMenus As System.Windows.Forms.CheckBox
+    Friend WithEvents cbListInFonts As System.Windows.Forms.CheckBox
+    Friend WithEvents cbListFullNames As System.Windows.Forms.CheckBox
+    Friend WithEvents cbLivePreview As System.Windows.Forms.CheckBox
+    Friend WithEvents cbInstantPreview As System.Windows.Forms.CheckBox
+    Friend WithEvents cbListTypeIcon As System.Windows.Forms.CheckBox
+    Friend WithEvents cbListTopSection As System.Windows.Forms.CheckBox
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents MyVersion As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents HelpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AboutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents gbFillBlobHitDetect As System.Windows.Forms.GroupBox
+    Friend WithEvents nFillBlobHitDetect As System.Windows.Forms.NumericUpDown
+    Friend WithEvents gbFreehandEndHitDetect As System.Windows.Forms.GroupBox
+    Friend WithEvents nFreehandEndHitDetect As System.Windows.Forms.NumericUpDown
+    Friend WithEvents PrintDialog1 As System.Windows.Forms.PrintDialog
+    Friend WithEvents PrintDocument1 As System.Drawing.Printing.PrintDocument
+    Friend WithEvents PrintPreviewDialog1 As System.Windows.Forms.PrintPreviewDialog
+    Friend WithEvents lblPath As System.Windows.Forms.Label
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PrintListToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PrintPreviewListToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents cbCreateBitmapDPI As System.Windows.Forms.ComboBox
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents cbTransparencyBecomesCurrent As System.Windows.Forms.CheckBox
+    Friend WithEvents gbArrows As System.Windows.Forms.GroupBox
+    Friend WithEvents pbArrow4 As System.Windows.Forms.PictureBox
+    Friend WithEvents pbArrow3 As System.Windows.Forms.PictureBox
+    Friend WithEvents nFTPReceiveTimeout As System.Windows.Forms.NumericUpDown
+    Friend WithEvents FTPReceiveTimeout As System.Windows.Forms.Label
+    Friend WithEvents cbFTPTrace As System.Windows.Forms.CheckBox
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents LinkLabel1 As System.Windows.Forms.LinkLabel
+    Friend WithEvents FileMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SaveToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents gbImportPixelSize As System.Windows.Forms.GroupBox
+    Friend WithEvents cbResizeToPixelSize As System.Windows.Forms.CheckBox
+    Friend WithEvents cboMaxImportPixelSize As System.Windows.Forms.ComboBox
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents SettingsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolbarsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TabControl2 As System.Windows.Forms.TabControl
+    Friend WithEvents tabGeneral As System.Windows.Forms.TabPage
+    Friend WithEvents tabBlobs As System.Windows.Forms.TabPage
+    Friend WithEvents tabText As System.Windows.Forms.TabPage
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents tabBitmap As System.Windows.Forms.TabPage
+    Friend WithEvents tabArrowScale As System.Windows.Forms.TabPage
+    Friend WithEvents tabFTP As System.Windows.Forms.TabPage
+    Friend WithEvents TreeView1 As System.Windows.Forms.TreeView
+    Friend WithEvents lblMaskColor As System.Windows.Forms.Label
+    Friend WithEvents btnMaskColor As System.Windows.Forms.Button
+    Friend WithEvents nMaskTrans As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lblMaskTransparency As System.Windows.Forms.Label
+    Friend WithEvents tabAbout As System.Windows.Forms.TabPage
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents cbAutoDeselectFreehand As System.Windows.Forms.CheckBox
+    Friend WithEvents nAutoJoinDelay As System.Windows.Forms.NumericUpDown
+    Friend WithEvents cbFreehandPtrCrosshair As System.Windows.Forms.CheckBox
+    Friend WithEvents lblAutoJoinDelay As System.Windows.Forms.Label
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox3 As System.Windows.Forms.PictureBox
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents LinkLabel2 As System.Windows.Forms.LinkLabel
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents LinkLabel3 As System.Windows.Forms.LinkLabel
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents SettingsToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolbarsToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PictureBox4 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox5 As System.Windows.Forms.PictureBox
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents PictureBox6 As System.Windows.Forms.PictureBox
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents PictureBox7 As System.Windows.Forms.PictureBox
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents PictureBox8 As System.Windows.Forms.PictureBox
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents PictureBox9 As System.Windows.Forms.PictureBox
+    Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Friend WithEvents PictureBox10 As System.Windows.Forms.PictureBox
+    Friend WithEvents GroupBox8 As System.Windows.Forms.GroupBox
+    Friend WithEvents nExportJPEGCompression As System.Windows.Forms.NumericUpDown
+    Friend WithEvents FileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents File_Load As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HelpMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents File_Load_Settings As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents File_Save As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents File_Save_Settings As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents File_Separator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents File_Exit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents File_Print As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents File_Print_Preview As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Help_About As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cbLaunchSelected As System.Windows.Forms.CheckBox
+    Friend WithEvents cmdExit As System.Windows.Forms.Button
+    Friend WithEvents btnDeactivationColor As System.Windows.Forms.Button
+    Friend WithEvents lblDeactivationColor As System.Windows.Forms.Label
+    Friend WithEvents lblSelectionColor As System.Windows.Forms.Label
+    Friend WithEvents btnSelectionColor As System.Windows.Forms.Button
+    Friend WithEvents lblStripeColor As System.Windows.Forms.Label
+    Friend WithEvents btnStripeColor As System.Windows.Forms.Button
+    Friend WithEvents cbMouseWheelZoom As System.Windows.Forms.CheckBox
+    Friend WithEvents RecentlyOpenedFiles As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PictureBox11 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox12 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox13 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox14 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox15 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox16 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox17 As System.Windows.Forms.PictureBox
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+
+#End Region
+
 End Class
