@@ -18,8 +18,8 @@ Partial Public Class ZalraNor
         ' short-circuiting, so both sides are always evaluated.
         If e.Button.ToString = "Right" And cbListSubMenus.Enabled = True Then
             Dim answer As MsgBoxResult
-            answer = CType(MsgBox("Are you sure you want to reset " & cbListSubMenus.Text & " to default", MsgBoxStyle.Critical + MsgBoxStyle.YesNo, "Warning! " & cbListSubMenus.Text), MsgBoxResult)
-            If answer = CType(MsgBoxResult.Yes, MsgBoxResult) Then
+            answer = MsgBox("Are you sure you want to reset " & cbListSubMenus.Text & " to default", MsgBoxStyle.Critical + MsgBoxStyle.YesNo, "Warning! " & cbListSubMenus.Text)
+            If answer = MsgBoxResult.Yes Then
                 Dim nCurNode As TreeNode
                 ' A node must be selected. SelectedNode is Nothing otherwise, and reading its Tag
                 ' throws a NullReferenceException. Every handler that writes in this form has the
@@ -48,8 +48,8 @@ Partial Public Class ZalraNor
     Private Sub cbListTopSection_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles cbListTopSection.MouseUp
         If e.Button.ToString = "Right" And cbListTopSection.Enabled = True Then
             Dim answer As MsgBoxResult
-            answer = CType(MsgBox("Are you sure you want to reset " & cbListTopSection.Text & " to default", MsgBoxStyle.Critical + MsgBoxStyle.YesNo, "Warning! " & cbListTopSection.Text), MsgBoxResult)
-            If answer = CType(MsgBoxResult.Yes, MsgBoxResult) Then
+            answer = MsgBox("Are you sure you want to reset " & cbListTopSection.Text & " to default", MsgBoxStyle.Critical + MsgBoxStyle.YesNo, "Warning! " & cbListTopSection.Text)
+            If answer = MsgBoxResult.Yes Then
                 Dim nCurNode As TreeNode
                 nCurNode = TreeView1.SelectedNode
                 Dim Path As String
@@ -71,8 +71,8 @@ Partial Public Class ZalraNor
     Private Sub cbListTypeIcon_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles cbListTypeIcon.MouseUp
         If e.Button.ToString = "Right" And cbListTypeIcon.Enabled = True Then
             Dim answer As MsgBoxResult
-            answer = CType(MsgBox("Are you sure you want to reset " & cbListTypeIcon.Text & " to default", MsgBoxStyle.Critical + MsgBoxStyle.YesNo, "Warning! " & cbListTypeIcon.Text), MsgBoxResult)
-            If answer = CType(MsgBoxResult.Yes, MsgBoxResult) Then
+            answer = MsgBox("Are you sure you want to reset " & cbListTypeIcon.Text & " to default", MsgBoxStyle.Critical + MsgBoxStyle.YesNo, "Warning! " & cbListTypeIcon.Text)
+            If answer = MsgBoxResult.Yes Then
                 Dim nCurNode As TreeNode
                 nCurNode = TreeView1.SelectedNode
                 Dim Path As String
@@ -94,8 +94,8 @@ Partial Public Class ZalraNor
     Private Sub cbLivePreview_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles cbLivePreview.MouseUp
         If e.Button.ToString = "Right" And cbLivePreview.Enabled = True Then
             Dim answer As MsgBoxResult
-            answer = CType(MsgBox("Are you sure you want to reset " & cbLivePreview.Text & " to default", MsgBoxStyle.Critical + MsgBoxStyle.YesNo, "Warning! " & cbLivePreview.Text), MsgBoxResult)
-            If answer = CType(MsgBoxResult.Yes, MsgBoxResult) Then
+            answer = MsgBox("Are you sure you want to reset " & cbLivePreview.Text & " to default", MsgBoxStyle.Critical + MsgBoxStyle.YesNo, "Warning! " & cbLivePreview.Text)
+            If answer = MsgBoxResult.Yes Then
                 Dim nCurNode As TreeNode
                 nCurNode = TreeView1.SelectedNode
                 Dim Path As String
@@ -117,8 +117,8 @@ Partial Public Class ZalraNor
     Private Sub cbSmartQuotes_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles cbSmartQuotes.MouseUp
         If e.Button.ToString = "Right" And cbSmartQuotes.Enabled = True Then
             Dim answer As MsgBoxResult
-            answer = CType(MsgBox("Are you sure you want to reset " & cbSmartQuotes.Text & " to default", MsgBoxStyle.Critical + MsgBoxStyle.YesNo, "Warning! " & cbSmartQuotes.Text), MsgBoxResult)
-            If answer = CType(MsgBoxResult.Yes, MsgBoxResult) Then
+            answer = MsgBox("Are you sure you want to reset " & cbSmartQuotes.Text & " to default", MsgBoxStyle.Critical + MsgBoxStyle.YesNo, "Warning! " & cbSmartQuotes.Text)
+            If answer = MsgBoxResult.Yes Then
                 Dim nCurNode As TreeNode
                 nCurNode = TreeView1.SelectedNode
                 Dim Path As String
@@ -189,10 +189,10 @@ Partial Public Class ZalraNor
     Private Sub gbFreehandEndHitDetect_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles gbFreehandEndHitDetect.KeyDown
         Dim answer As MsgBoxResult
 
-        answer = CType(MsgBox("Are you sure you want to" & vbCr _
-         & "set " & cbZoomToFit.Text & " to Default?", MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question, "WARNING: " & cbZoomToFit.Text), MsgBoxResult)
+        answer = MsgBox("Are you sure you want to" & vbCr _
+         & "set " & cbZoomToFit.Text & " to Default?", MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question, "WARNING: " & cbZoomToFit.Text)
 
-        If answer = CType(MsgBoxResult.Yes, MsgBoxResult) Then
+        If answer = MsgBoxResult.Yes Then
             Dim nCurNode As TreeNode
             nCurNode = TreeView1.SelectedNode
             Dim Path As String
@@ -288,8 +288,8 @@ Partial Public Class ZalraNor
 
         ' Ctrl+Enter prompts to reset. The default connection type is list index 2.
         If e.KeyCode = 13 And k_Control_Active = True Then
-            answer = CType(MsgBox("Are you sure you want to set FTP Connection Type to default", MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Warning!: FTP Connection Type"), MsgBoxResult)
-            If answer = CType(MsgBoxResult.Yes, MsgBoxResult) Then
+            answer = MsgBox("Are you sure you want to set FTP Connection Type to default", MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Warning!: FTP Connection Type")
+            If answer = MsgBoxResult.Yes Then
                 Dim nCurNode As TreeNode
                 nCurNode = TreeView1.SelectedNode
                 Dim Path As String
@@ -309,8 +309,8 @@ Partial Public Class ZalraNor
 
         ' Right-click reset, same default index 2 as the Ctrl+Enter path.
         If e.Button.ToString = "Right" And FTPConnectionType.Enabled = True Then
-            answer = CType(MsgBox("Are you sure you want to set FTP Connection Type to default", MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Warning!: FTP Connection Type"), MsgBoxResult)
-            If answer = CType(MsgBoxResult.Yes, MsgBoxResult) Then
+            answer = MsgBox("Are you sure you want to set FTP Connection Type to default", MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Warning!: FTP Connection Type")
+            If answer = MsgBoxResult.Yes Then
                 Dim nCurNode As TreeNode
                 nCurNode = TreeView1.SelectedNode
                 Dim Path As String
@@ -490,9 +490,9 @@ Partial Public Class ZalraNor
         Dim answer As MsgBoxResult
 
         If e.KeyCode = 13 And k_Control_Active = True Then
-            answer = CType(MsgBox("Are you sure you want to" & vbCr & _
-                                  "set " & cbColorLinePopUp.Text & " to Default?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question, "WARNING: " & cbColorLinePopUp.Text), MsgBoxResult)
-            If answer = CType(MsgBoxResult.Yes, MsgBoxResult) Then
+            answer = MsgBox("Are you sure you want to" & vbCr & _
+                                  "set " & cbColorLinePopUp.Text & " to Default?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question, "WARNING: " & cbColorLinePopUp.Text)
+            If answer = MsgBoxResult.Yes Then
                 Dim nCurNode As TreeNode
                 nCurNode = TreeView1.SelectedNode
                 Dim Path As String
@@ -513,9 +513,9 @@ Partial Public Class ZalraNor
         ' Right-click on an enabled box offers the same reset to 1 as Ctrl+Enter.
         If e.Button.ToString = "Right" And cbColorLinePopUp.Enabled = True Then
             Dim answer As MsgBoxResult
-            answer = CType(MsgBox("Are you sure you want to" & vbCr & _
-                                  "set " & cbColorLinePopUp.Text & " to Default?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question, "WARNING: " & cbColorLinePopUp.Text), MsgBoxResult)
-            If answer = CType(MsgBoxResult.Yes, MsgBoxResult) Then
+            answer = MsgBox("Are you sure you want to" & vbCr & _
+                                  "set " & cbColorLinePopUp.Text & " to Default?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question, "WARNING: " & cbColorLinePopUp.Text)
+            If answer = MsgBoxResult.Yes Then
                 Dim nCurNode As TreeNode
                 nCurNode = TreeView1.SelectedNode
                 Dim Path As String
@@ -572,9 +572,9 @@ Partial Public Class ZalraNor
 
         ' Only Ctrl+Enter acts here. Plain Enter is left to the Click handler.
         If e.KeyCode = 13 And k_Control_Active = True Then
-            answer = CType(MsgBox("Are you sure you want to" & vbCr & _
-                                  "set " & cbBitmapFillBehaviour.Text & " to Default?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question, "WARNING: " & cbBitmapFillBehaviour.Text), MsgBoxResult)
-            If answer = CType(MsgBoxResult.Yes, MsgBoxResult) Then
+            answer = MsgBox("Are you sure you want to" & vbCr & _
+                                  "set " & cbBitmapFillBehaviour.Text & " to Default?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question, "WARNING: " & cbBitmapFillBehaviour.Text)
+            If answer = MsgBoxResult.Yes Then
                 ' The default is {1,1,0}, the same array the Click handler writes for a cleared
                 ' box.
                 Dim BitmapFillBehaviourValue(2) As Integer
@@ -599,9 +599,9 @@ Partial Public Class ZalraNor
     Private Sub cbBitmapFillBehaviour_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles cbBitmapFillBehaviour.MouseUp
         If e.Button.ToString = "Right" And cbBitmapFillBehaviour.Enabled = True Then
             Dim answer As MsgBoxResult
-            answer = CType(MsgBox("Are you sure you want to" & vbCr & _
-                                  "set " & cbBitmapFillBehaviour.Text & " to Default?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question, "WARNING: " & cbBitmapFillBehaviour.Text), MsgBoxResult)
-            If answer = CType(MsgBoxResult.Yes, MsgBoxResult) Then
+            answer = MsgBox("Are you sure you want to" & vbCr & _
+                                  "set " & cbBitmapFillBehaviour.Text & " to Default?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question, "WARNING: " & cbBitmapFillBehaviour.Text)
+            If answer = MsgBoxResult.Yes Then
                 ' The right-click reset writes the same {1,1,0} default as Ctrl+Enter.
                 Dim BitmapFillBehaviourValue(2) As Integer
                 BitmapFillBehaviourValue(0) = 1
@@ -660,9 +660,9 @@ Partial Public Class ZalraNor
 
         ' Ctrl+Enter prompts to reset. The default number of connect retries is 2.
         If e.KeyCode = 13 And k_Control_Active = True Then
-            answer = CType(MsgBox("Are you sure you want to" & vbCr & _
-                                  "set FTP Connect Retries to Default?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question, "WARNING: FTP Connect Retries"), MsgBoxResult)
-            If answer = CType(MsgBoxResult.Yes, MsgBoxResult) Then
+            answer = MsgBox("Are you sure you want to" & vbCr & _
+                                  "set FTP Connect Retries to Default?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question, "WARNING: FTP Connect Retries")
+            If answer = MsgBoxResult.Yes Then
                 Dim nCurNode As TreeNode
                 nCurNode = TreeView1.SelectedNode
                 Dim Path As String
@@ -681,9 +681,9 @@ Partial Public Class ZalraNor
         ' Right-click reset to the same default of 2.
         If e.Button.ToString = "Right" And nFTPConnectRetries.Enabled = True Then
             Dim answer As MsgBoxResult
-            answer = CType(MsgBox("Are you sure you want to" & vbCr & _
-                                  "set FTP Connect Retries to Default?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question, "WARNING: FTP Connect Retries"), MsgBoxResult)
-            If answer = CType(MsgBoxResult.Yes, MsgBoxResult) Then
+            answer = MsgBox("Are you sure you want to" & vbCr & _
+                                  "set FTP Connect Retries to Default?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question, "WARNING: FTP Connect Retries")
+            If answer = MsgBoxResult.Yes Then
                 Dim nCurNode As TreeNode
                 nCurNode = TreeView1.SelectedNode
                 Dim Path As String
@@ -734,9 +734,9 @@ Partial Public Class ZalraNor
 
         ' Ctrl+Enter prompts to reset. The default connect timeout is 2.
         If e.KeyCode = 13 And k_Control_Active = True Then
-            answer = CType(MsgBox("Are you sure you want to" & vbCr & _
-                                  "set FTP Connect Timeout to Default?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question, "WARNING: FTP Connect Timeout"), MsgBoxResult)
-            If answer = CType(MsgBoxResult.Yes, MsgBoxResult) Then
+            answer = MsgBox("Are you sure you want to" & vbCr & _
+                                  "set FTP Connect Timeout to Default?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question, "WARNING: FTP Connect Timeout")
+            If answer = MsgBoxResult.Yes Then
                 Dim nCurNode As TreeNode
                 nCurNode = TreeView1.SelectedNode
                 Dim Path As String
@@ -753,9 +753,9 @@ Partial Public Class ZalraNor
         ' Right-click reset to the same default of 2.
         If e.Button.ToString = "Right" And nFTPConnectTimeout.Enabled = True Then
             Dim answer As MsgBoxResult
-            answer = CType(MsgBox("Are you sure you want to" & vbCr & _
-                                  "set FTP Connect Timeout to Default?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question, "WARNING: FTP Connect Timeout"), MsgBoxResult)
-            If answer = CType(MsgBoxResult.Yes, MsgBoxResult) Then
+            answer = MsgBox("Are you sure you want to" & vbCr & _
+                                  "set FTP Connect Timeout to Default?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question, "WARNING: FTP Connect Timeout")
+            If answer = MsgBoxResult.Yes Then
                 Dim nCurNode As TreeNode
                 nCurNode = TreeView1.SelectedNode
                 Dim Path As String
@@ -808,18 +808,17 @@ Partial Public Class ZalraNor
         ' Ctrl+Enter prompts to reset. The default data receive timeout is 1, not the 2 used for
         ' the connect values.
         If e.KeyCode = 13 And k_Control_Active = True Then
-            answer = CType(MsgBox("Are you sure you want to" & vbCr & _
-                                  "set FTP Data Receive Timeout to Default?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question, "WARNING: FTP Data Receive Timeout"), MsgBoxResult)
-            If answer = CType(MsgBoxResult.Yes, MsgBoxResult) Then
+            answer = MsgBox("Are you sure you want to" & vbCr & _
+                                  "set FTP Data Receive Timeout to Default?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question, "WARNING: FTP Data Receive Timeout")
+            If answer = MsgBoxResult.Yes Then
                 Dim nCurNode As TreeNode
                 nCurNode = TreeView1.SelectedNode
                 Dim Path As String
                 Path = CType(nCurNode.Tag, String)
-                RWRegistry.SetFTPDataReceiveTimeout(Path, CType(1, Integer))
+                RWRegistry.SetFTPDataReceiveTimeout(Path, 1)
                 nCurNode.Tag = Path
-                ' The control is given the same 1 as a Decimal so the display matches the stored
-                ' value.
-                nFTPDataReceiveTimeout.Value = CType(1, Decimal)
+                ' The control is given the same 1, so the display matches the stored value.
+                nFTPDataReceiveTimeout.Value = 1
             End If
             k_Control_Active = False
         End If
