@@ -371,7 +371,7 @@ Partial Public Class ZalraNor
 
     Private Sub ExitToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles File_Exit.Click
         ' The application path is read from the selected version before the form closes. Shell is
-        ' called without waiting, with style 1 (normal window with focus), so the launched program
+        ' called without waiting, with vbNormalFocus (normal window with focus), so the launched program
         ' runs on after this tool exits.
         If cbLaunchSelected.Checked = True Then
             Dim treeNode As TreeNode = TreeView1.SelectedNode
@@ -380,7 +380,7 @@ Partial Public Class ZalraNor
             ' The same tag key is used to find the executable for the chosen version.
             apppath = RWRegistry.GetAppPath(tmpstr)
             treeNode.Tag = tmpstr
-            Shell(apppath, 1, False)
+            Shell(apppath, vbNormalFocus, False)
         End If
         Me.Close()
     End Sub

@@ -275,9 +275,8 @@ Partial Public Class ZalraNor
         Call Set_Control_Active_State(e)
         Dim answer As MsgBoxResult
 
-        ' KeyCode 13 is Keys.Enter. Plain Enter stores the currently selected index as the
-        ' connection type.
-        If e.KeyCode = 13 And k_Control_Active = False Then
+        ' Plain Enter stores the currently selected index as the connection type.
+        If e.KeyCode = Keys.Enter And k_Control_Active = False Then
             Dim nCurNode As TreeNode
             nCurNode = TreeView1.SelectedNode
             Dim Path As String
@@ -287,7 +286,7 @@ Partial Public Class ZalraNor
         End If
 
         ' Ctrl+Enter prompts to reset. The default connection type is list index 2.
-        If e.KeyCode = 13 And k_Control_Active = True Then
+        If e.KeyCode = Keys.Enter And k_Control_Active = True Then
             answer = MsgBox("Are you sure you want to set FTP Connection Type to default", MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Warning!: FTP Connection Type")
             If answer = MsgBoxResult.Yes Then
                 Dim nCurNode As TreeNode
@@ -489,7 +488,7 @@ Partial Public Class ZalraNor
         Call Set_Control_Active_State(e)
         Dim answer As MsgBoxResult
 
-        If e.KeyCode = 13 And k_Control_Active = True Then
+        If e.KeyCode = Keys.Enter And k_Control_Active = True Then
             answer = MsgBox("Are you sure you want to" & vbCr & _
                                   "set " & cbColorLinePopUp.Text & " to Default?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question, "WARNING: " & cbColorLinePopUp.Text)
             If answer = MsgBoxResult.Yes Then
@@ -571,7 +570,7 @@ Partial Public Class ZalraNor
         Dim answer As MsgBoxResult
 
         ' Only Ctrl+Enter acts here. Plain Enter is left to the Click handler.
-        If e.KeyCode = 13 And k_Control_Active = True Then
+        If e.KeyCode = Keys.Enter And k_Control_Active = True Then
             answer = MsgBox("Are you sure you want to" & vbCr & _
                                   "set " & cbBitmapFillBehaviour.Text & " to Default?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question, "WARNING: " & cbBitmapFillBehaviour.Text)
             If answer = MsgBoxResult.Yes Then
@@ -648,7 +647,7 @@ Partial Public Class ZalraNor
         Dim answer As MsgBoxResult
 
         ' Plain Enter stores the typed or spun value.
-        If e.KeyCode = 13 And k_Control_Active = False Then
+        If e.KeyCode = Keys.Enter And k_Control_Active = False Then
             Dim nCurNode As TreeNode
             nCurNode = TreeView1.SelectedNode
             Dim Path As String
@@ -659,7 +658,7 @@ Partial Public Class ZalraNor
         End If
 
         ' Ctrl+Enter prompts to reset. The default number of connect retries is 2.
-        If e.KeyCode = 13 And k_Control_Active = True Then
+        If e.KeyCode = Keys.Enter And k_Control_Active = True Then
             answer = MsgBox("Are you sure you want to" & vbCr & _
                                   "set FTP Connect Retries to Default?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question, "WARNING: FTP Connect Retries")
             If answer = MsgBoxResult.Yes Then
@@ -723,7 +722,7 @@ Partial Public Class ZalraNor
         Dim answer As MsgBoxResult
 
         ' Plain Enter stores the current timeout value.
-        If e.KeyCode = 13 And k_Control_Active = False Then
+        If e.KeyCode = Keys.Enter And k_Control_Active = False Then
             Dim nCurNode As TreeNode
             nCurNode = TreeView1.SelectedNode
             Dim Path As String
@@ -733,7 +732,7 @@ Partial Public Class ZalraNor
         End If
 
         ' Ctrl+Enter prompts to reset. The default connect timeout is 2.
-        If e.KeyCode = 13 And k_Control_Active = True Then
+        If e.KeyCode = Keys.Enter And k_Control_Active = True Then
             answer = MsgBox("Are you sure you want to" & vbCr & _
                                   "set FTP Connect Timeout to Default?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question, "WARNING: FTP Connect Timeout")
             If answer = MsgBoxResult.Yes Then
@@ -796,7 +795,7 @@ Partial Public Class ZalraNor
 
 
         ' Plain Enter stores the current data receive timeout.
-        If e.KeyCode = 13 And k_Control_Active = False Then
+        If e.KeyCode = Keys.Enter And k_Control_Active = False Then
             Dim nCurNode As TreeNode
             nCurNode = TreeView1.SelectedNode
             Dim Path As String
@@ -807,7 +806,7 @@ Partial Public Class ZalraNor
 
         ' Ctrl+Enter prompts to reset. The default data receive timeout is 1, not the 2 used for
         ' the connect values.
-        If e.KeyCode = 13 And k_Control_Active = True Then
+        If e.KeyCode = Keys.Enter And k_Control_Active = True Then
             answer = MsgBox("Are you sure you want to" & vbCr & _
                                   "set FTP Data Receive Timeout to Default?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question, "WARNING: FTP Data Receive Timeout")
             If answer = MsgBoxResult.Yes Then
