@@ -87,21 +87,10 @@ Module RWRegistry
     ''' </summary>
     Public Function FindOptions(ByVal xKey As String) As Boolean
         Dim oKey As RegistryKey
-        Dim sSub As String
         Dim aSubKey() As String
-        Dim aOption() As String
-        Dim iIndex As Integer
-        Dim sKeys As String
         Dim bOptionPresent As Boolean
-        Dim bGeneralPresent As Boolean
-        Dim bFilesPresent As Boolean
         bOptionPresent = False
-        bGeneralPresent = False
-        bFilesPresent = False
-        iIndex = 0
-        ReDim aOption(0)
-        aOption(0) = ""
-        sKeys = "" : Dim sKey As String
+        Dim sKey As String
         oKey = Registry.CurrentUser.OpenSubKey(xKey)
         aSubKey = oKey.GetSubKeyNames()
         oKey.Close()
@@ -1714,7 +1703,6 @@ Module RWRegistry
         Dim namenkey As String
         Dim subkeynames() As String = {""}
         Dim subkeyname As String
-        Dim lpath As String
         namenkey = Path & "\\BarsNormal"
         Dim m_key As RegistryKey
         Try
@@ -1820,18 +1808,14 @@ Module RWRegistry
     'stripped from default template in value name under options submenu for given key
     Public Function GetAppPath(ByRef Path As String) As String
         Dim label As String
-        Dim subKeys As String()
         Dim sEXENAME As String
         Dim temp As Integer
-        Dim labels As String
-        Dim fpath As String
-        fpath = Path
         Dim xPath() As String
         label = Path & "\\Options\\NewTemplates"
 
         ' The path is joined with the two-character "\\" separator, so splitting on it yields the
         ' segments. "Software\\Xara\\XaraX1" gives a last element of "XaraX1".
-        xPath = Split(fpath, "\\", , 0)
+        xPath = Split(Path, "\\", , 0)
         Try
             Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(label)
             sEXENAME = CStr(m_key.GetValue("DefaultDrawingFile", Nothing))
@@ -2011,7 +1995,6 @@ Module RWRegistry
         Dim GalleryPath, GalleryFolderPath As String
         Dim DescriptionPath As String
         Dim GalleryDescription As String
-        Dim GalleryName As String
         Dim GalleryType As String
         Dim gTypePath As String
         Dim GalleryDescriptionKey As RegistryKey
@@ -2062,20 +2045,13 @@ Module RWRegistry
     ''' description and type by name. If one key is missing, the writes after it are skipped.
     ''' </summary>
     Public Sub SetGallerySubKeys(ByRef Path As String, ByVal KeyName As String, ByVal Description As String, ByVal FolderPath As String, ByVal GalleryType As String)
-        Dim GalleryPath, GalleryFolderPath As String
+        Dim GalleryPath As String
         Dim DescriptionPath As String
-        Dim GalleryDescription As String
-        Dim GalleryName As String
-        Dim gPath As String
         Dim GalleryDescriptionKey As RegistryKey
         Dim GalleryFolderKey As RegistryKey
         Dim gTypeKey As RegistryKey
         Dim gTypePath As String
-        Dim GalleryPathKey As RegistryKey
-        Dim iIndex As Integer = 0
-        Dim gKey As String
         GalleryPath = Path & "Gallery"
-        GalleryFolderPath = GalleryPath
         DescriptionPath = GalleryPath & "Descriptions"
         gTypePath = GalleryPath & "GalleryTypes"
         Try

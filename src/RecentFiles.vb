@@ -247,9 +247,6 @@ Public Class RecentFiles
     ''' </summary>
     Public Function getThumbnail(ByRef sFilePath As Object) As System.Drawing.Image
 
-        Const TEXT_ID As String = "XARA"
-        Const TEXT_TERMINATOR As String = "££" + vbCrLf
-
         Dim RawBinaryData As BinaryReader
         ' Opened outside the Try, so a missing or unreadable file throws to the caller. In
         ' BuildGrid that makes the row show as not found.

@@ -7,10 +7,6 @@ Module Thumbnails
     ''' </summary>
     Function getThumbnail(ByRef sFilePath As String, ByVal thumbSize As Integer) As System.Drawing.Image
 
-        Dim xmlChars As String = "XARA"
-        Dim thmbMarker As String = "££" & vbCrLf
-
-
         Dim br As New BinaryReader(File.Open(sFilePath, FileMode.Open, FileAccess.Read, FileShare.ReadWrite))
         Try
             Dim mark As String = New String(br.ReadChars(4))
