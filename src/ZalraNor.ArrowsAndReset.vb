@@ -221,7 +221,7 @@ Partial Public Class ZalraNor
         ' Name......: cmdReset_Click
         '======================================================================
 
-        Dim Guidelines() As Integer = New Integer(2) {}
+        Dim BitmapFillBehaviour() As Integer = New Integer(2) {}
         ' New Integer(3) has upper bound 3, so this holds four elements, {255, 0, 0, 0} once
         ' filled. All four go to SetGuidesLayerColor, and the button below shows the first three
         ' as pure red.
@@ -232,8 +232,8 @@ Partial Public Class ZalraNor
         Dim Colour As System.Drawing.Color
         Dim TranslatedColor As System.Drawing.Color
 
-        Guidelines(0) = 1
-        Guidelines(1) = 1
+        BitmapFillBehaviour(0) = 1
+        BitmapFillBehaviour(1) = 1
         RGB(0) = 255
         RGB(1) = 0
         RGB(2) = 0
@@ -267,7 +267,7 @@ Partial Public Class ZalraNor
             Me.nupArrow4.Value = 18
 
             If Me.cbBitmapFillBehaviour.Enabled = True Then
-                RWRegistry.SetBitmapFillBehaviour(Me.TreeView1.SelectedNode.Tag, Guidelines)
+                RWRegistry.SetBitmapFillBehaviour(Me.TreeView1.SelectedNode.Tag, BitmapFillBehaviour)
                 Me.cbBitmapFillBehaviour.Checked = False
             End If
 

@@ -3,7 +3,7 @@ Partial Class ZalraNor
 
 #Region "Windows Form Designer generated code "
 
-    Friend WithEvents GuideLayerColour As System.Windows.Forms.ColorDialog
+    Friend WithEvents ColourDialog As System.Windows.Forms.ColorDialog
     Friend WithEvents gbVersion As System.Windows.Forms.GroupBox
     Friend WithEvents lblIniVersion As System.Windows.Forms.Label
     Friend WithEvents Label2 As System.Windows.Forms.Label

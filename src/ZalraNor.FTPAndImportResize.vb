@@ -305,7 +305,7 @@ Partial Public Class ZalraNor
     ''' This loads the resize flag and the maximum pixel size for the selected node and sets both
     ''' controls. A getter result of -1 disables the matching control and blanks it.
     ''' </summary>
-    Private Sub CheckImportResize(ByRef Patch As String)
+    Private Sub CheckImportResize(ByRef Path As String)
         Dim TmpPixelSize As Integer
         Dim TmpResize As Integer
 

@@ -9,7 +9,7 @@ Partial Public Class ZalraNor
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(ZalraNor))
-        Me.GuideLayerColour = New System.Windows.Forms.ColorDialog
+        Me.ColourDialog = New System.Windows.Forms.ColorDialog
         Me.gbVersion = New System.Windows.Forms.GroupBox
         Me.lblPath = New System.Windows.Forms.Label
         Me.lblIniVersion = New System.Windows.Forms.Label

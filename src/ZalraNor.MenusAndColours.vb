@@ -86,19 +86,19 @@ Partial Public Class ZalraNor
     ''' order. Cancelling the dialog changes neither the button nor the registry.
     ''' </summary>
     Private Sub btnDeactivationColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeactivationColor.Click
-        GuideLayerColour.FullOpen = True
-        GuideLayerColour.Color = btnDeactivationColor.BackColor
-        If GuideLayerColour.ShowDialog() = DialogResult.OK Then
-            btnDeactivationColor.BackColor = GuideLayerColour.Color
-            Dim ColorSelected As Color = GuideLayerColour.Color
+        ColourDialog.FullOpen = True
+        ColourDialog.Color = btnDeactivationColor.BackColor
+        If ColourDialog.ShowDialog() = DialogResult.OK Then
+            btnDeactivationColor.BackColor = ColourDialog.Color
+            Dim ColorSelected As Color = ColourDialog.Color
             Dim newColorDWORD As Int32
             Dim newColorString As String
             ' Rebuilding the colour with FromArgb removes any known-colour name. Otherwise ToHtml
             ' could return a name such as "Red", which Convert.ToInt32(..., 16) cannot parse.
-            If InStr(GuideLayerColour.Color.Name, "#") = 0 Then
+            If InStr(ColourDialog.Color.Name, "#") = 0 Then
                 newColorString = System.Drawing.ColorTranslator.ToHtml(System.Drawing.Color.FromArgb(ColorSelected.A, ColorSelected.R, ColorSelected.G, ColorSelected.B))
             Else
-                newColorString = System.Drawing.ColorTranslator.ToHtml(GuideLayerColour.Color)
+                newColorString = System.Drawing.ColorTranslator.ToHtml(ColourDialog.Color)
             End If
             ' ToHtml drops alpha and gives "#RRGGBB". For example, "#7DBEFF" becomes "7DBEFF",
             ' which is 8240895. The value always falls between 0 and 16777215.
@@ -109,14 +109,14 @@ Partial Public Class ZalraNor
     End Sub
     ' btnSelectionColor control -------------------------------------------------------------------------------------------
     Private Sub btnSelectionColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelectionColor.Click
-        GuideLayerColour.FullOpen = True
-        GuideLayerColour.Color = btnSelectionColor.BackColor
-        If GuideLayerColour.ShowDialog = DialogResult.OK Then
-            btnSelectionColor.BackColor = GuideLayerColour.Color
-            Dim ColorSelected As Color = GuideLayerColour.Color
+        ColourDialog.FullOpen = True
+        ColourDialog.Color = btnSelectionColor.BackColor
+        If ColourDialog.ShowDialog = DialogResult.OK Then
+            btnSelectionColor.BackColor = ColourDialog.Color
+            Dim ColorSelected As Color = ColourDialog.Color
             Dim newColorDWORD As Int32
             Dim newColorString As String
-            If InStr(GuideLayerColour.Color.Name, "#") = 0 Then
+            If InStr(ColourDialog.Color.Name, "#") = 0 Then
                 newColorString = System.Drawing.ColorTranslator.ToHtml(System.Drawing.Color.FromArgb(ColorSelected.A, ColorSelected.R, ColorSelected.G, ColorSelected.B))
             Else
                 newColorString = System.Drawing.ColorTranslator.ToHtml(btnSelectionColor.BackColor)
@@ -131,14 +131,14 @@ Partial Public Class ZalraNor
     ''' Same conversion as the deactivation colour, stored through SetStripeColor.
     ''' </summary>
     Private Sub btnStripeColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStripeColor.Click
-        GuideLayerColour.FullOpen = True
-        GuideLayerColour.Color = btnStripeColor.BackColor
-        If GuideLayerColour.ShowDialog = DialogResult.OK Then
-            btnStripeColor.BackColor = GuideLayerColour.Color
-            Dim ColorSelected As Color = GuideLayerColour.Color
+        ColourDialog.FullOpen = True
+        ColourDialog.Color = btnStripeColor.BackColor
+        If ColourDialog.ShowDialog = DialogResult.OK Then
+            btnStripeColor.BackColor = ColourDialog.Color
+            Dim ColorSelected As Color = ColourDialog.Color
             Dim newColorDWORD As Int32
             Dim newColorString As String
-            If InStr(GuideLayerColour.Color.Name, "#") = 0 Then
+            If InStr(ColourDialog.Color.Name, "#") = 0 Then
                 newColorString = System.Drawing.ColorTranslator.ToHtml(System.Drawing.Color.FromArgb(ColorSelected.A, ColorSelected.R, ColorSelected.G, ColorSelected.B))
             Else
                 newColorString = System.Drawing.ColorTranslator.ToHtml(btnStripeColor.BackColor)

@@ -369,7 +369,7 @@ Partial Public Class ZalraNor
         End If
     End Sub
 
-    Private Sub ExitToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles File_Exit.Click
+    Private Sub File_Exit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles File_Exit.Click
         ' The application path is read from the selected version before the form closes. Shell is
         ' called without waiting, with vbNormalFocus (normal window with focus), so the launched program
         ' runs on after this tool exits.

@@ -395,12 +395,12 @@ Partial Public Class ZalraNor
                 ' integer and the check box state must be kept in step.
                 Dim iAllPagesTheSame As Integer = 1
                 Dim Node As TreeNode = TreeView1.SelectedNode
-                ' The selected node's Tag is read into textNode, the setter is given textNode, and
-                ' the result is written back to Tag. Any change the setter makes to textNode is
+                ' The selected node's Tag is read into Path, the setter is given Path, and
+                ' the result is written back to Tag. Any change the setter makes to Path is
                 ' stored only through this write-back.
-                Dim textNode As String = Node.Tag
-                SetAllPagesTheSame(textNode, iAllPagesTheSame)
-                Node.Tag = textNode
+                Dim Path As String = Node.Tag
+                SetAllPagesTheSame(Path, iAllPagesTheSame)
+                Node.Tag = Path
                 ' Setting Checked raises CheckedChanged whenever the state actually changes.
                 cbAllPagesTheSame.Checked = True
             End If
@@ -422,9 +422,9 @@ Partial Public Class ZalraNor
             If answer = MsgBoxResult.Yes Then
                 Dim iAllPagesTheSame As Integer = 1
                 Dim Node As TreeNode = TreeView1.SelectedNode
-                Dim textNode As String = Node.Tag
-                SetAllPagesTheSame(textNode, iAllPagesTheSame)
-                Node.Tag = textNode
+                Dim Path As String = Node.Tag
+                SetAllPagesTheSame(Path, iAllPagesTheSame)
+                Node.Tag = Path
                 cbAllPagesTheSame.Checked = True
             End If
             ' The flag is cleared here as well, so a pending keyboard activation cannot raise a
@@ -451,9 +451,9 @@ Partial Public Class ZalraNor
                 ' The default here is 0, which matches Checked = False below.
                 Dim iHarderToDock As Integer = 0
                 Dim Node As TreeNode = TreeView1.SelectedNode
-                Dim textNode As String = Node.Tag
-                SetHarderToDock(textNode, iHarderToDock)
-                Node.Tag = textNode
+                Dim Path As String = Node.Tag
+                SetHarderToDock(Path, iHarderToDock)
+                Node.Tag = Path
                 cbHarderToDock.Checked = False
             End If
             k_Control_Active = False
@@ -468,9 +468,9 @@ Partial Public Class ZalraNor
             If answer = MsgBoxResult.Yes Then
                 Dim iHarderToDock As Integer = 0
                 Dim Node As TreeNode = TreeView1.SelectedNode
-                Dim textNode As String = Node.Tag
-                SetHarderToDock(textNode, iHarderToDock)
-                Node.Tag = textNode
+                Dim Path As String = Node.Tag
+                SetHarderToDock(Path, iHarderToDock)
+                Node.Tag = Path
                 cbHarderToDock.Checked = False
             End If
             k_Control_Active = False
@@ -494,9 +494,9 @@ Partial Public Class ZalraNor
             If answer = MsgBoxResult.Yes Then
                 Dim iHighQuality As Integer = 0
                 Dim Node As TreeNode = TreeView1.SelectedNode
-                Dim textNode As String = Node.Tag
-                SetHQAA(textNode, iHighQuality)
-                Node.Tag = textNode
+                Dim Path As String = Node.Tag
+                SetHQAA(Path, iHighQuality)
+                Node.Tag = Path
                 cbHighQualityAA.Checked = False
             End If
             k_Control_Active = False
@@ -511,9 +511,9 @@ Partial Public Class ZalraNor
             If answer = MsgBoxResult.Yes Then
                 Dim iHighQuality As Integer = 0
                 Dim Node As TreeNode = TreeView1.SelectedNode
-                Dim textNode As String = Node.Tag
-                SetHQAA(textNode, iHighQuality)
-                Node.Tag = textNode
+                Dim Path As String = Node.Tag
+                SetHQAA(Path, iHighQuality)
+                Node.Tag = Path
                 cbHighQualityAA.Checked = False
             End If
             k_Control_Active = False
@@ -538,9 +538,9 @@ Partial Public Class ZalraNor
             If answer = MsgBoxResult.Yes Then
                 Dim iLoadCurrent As Integer = 0
                 Dim Node As TreeNode = TreeView1.SelectedNode
-                Dim textNode As String = Node.Tag
-                SetLoadCurrentAttributes(textNode, iLoadCurrent)
-                Node.Tag = textNode
+                Dim Path As String = Node.Tag
+                SetLoadCurrentAttributes(Path, iLoadCurrent)
+                Node.Tag = Path
                 cbLoadCurrentAttributes.Checked = False
             End If
             k_Control_Active = False
@@ -555,9 +555,9 @@ Partial Public Class ZalraNor
             If answer = MsgBoxResult.Yes Then
                 Dim iLoadCurrent As Integer = 0
                 Dim Node As TreeNode = TreeView1.SelectedNode
-                Dim textNode As String = Node.Tag
-                SetLoadCurrentAttributes(textNode, iLoadCurrent)
-                Node.Tag = textNode
+                Dim Path As String = Node.Tag
+                SetLoadCurrentAttributes(Path, iLoadCurrent)
+                Node.Tag = Path
                 cbLoadCurrentAttributes.Checked = False
             End If
             k_Control_Active = False
@@ -583,9 +583,9 @@ Partial Public Class ZalraNor
                 ' passed, which matches Checked = False.
                 Dim iMakeBak As Integer
                 Dim Node As TreeNode = TreeView1.SelectedNode
-                Dim textNode As String = Node.Tag
-                SetMakeBak(textNode, iMakeBak)
-                Node.Tag = textNode
+                Dim Path As String = Node.Tag
+                SetMakeBak(Path, iMakeBak)
+                Node.Tag = Path
                 cbMakeBak.Checked = False
             End If
             k_Control_Active = False
@@ -600,9 +600,9 @@ Partial Public Class ZalraNor
                 ' As in the key handler, the uninitialized Integer passes 0 to SetMakeBak.
                 Dim iMakeBak As Integer
                 Dim Node As TreeNode = TreeView1.SelectedNode
-                Dim textNode As String = Node.Tag
-                SetMakeBak(textNode, iMakeBak)
-                Node.Tag = textNode
+                Dim Path As String = Node.Tag
+                SetMakeBak(Path, iMakeBak)
+                Node.Tag = Path
                 cbMakeBak.Checked = False
             End If
             k_Control_Active = False
@@ -625,9 +625,9 @@ Partial Public Class ZalraNor
             If answer = MsgBoxResult.Yes Then
                 Dim iPressureMode As Integer = 0
                 Dim Node As TreeNode = TreeView1.SelectedNode
-                Dim textNode As String = Node.Tag
-                SetPressureMode(textNode, iPressureMode)
-                Node.Tag = textNode
+                Dim Path As String = Node.Tag
+                SetPressureMode(Path, iPressureMode)
+                Node.Tag = Path
                 cbPressureMode.Checked = False
             End If
             k_Control_Active = False
@@ -640,9 +640,9 @@ Partial Public Class ZalraNor
             If answer = MsgBoxResult.Yes Then
                 Dim iPressureMode As Integer = 0
                 Dim Node As TreeNode = TreeView1.SelectedNode
-                Dim textNode As String = Node.Tag
-                SetPressureMode(textNode, iPressureMode)
-                Node.Tag = textNode
+                Dim Path As String = Node.Tag
+                SetPressureMode(Path, iPressureMode)
+                Node.Tag = Path
                 cbPressureMode.Checked = False
             End If
             k_Control_Active = False
@@ -666,11 +666,11 @@ Partial Public Class ZalraNor
             If answer = MsgBoxResult.Yes Then
                 Dim iCreateCurve As Integer = 1
                 Dim Node As TreeNode = TreeView1.SelectedNode
-                Dim textNode As String = Node.Tag
+                Dim Path As String = Node.Tag
                 ' The setter name here is SetCreateCurved. As with the other setters, the updated
-                ' textNode is written back to the node's Tag.
-                SetCreateCurved(textNode, iCreateCurve)
-                Node.Tag = textNode
+                ' Path is written back to the node's Tag.
+                SetCreateCurved(Path, iCreateCurve)
+                Node.Tag = Path
                 cbCreateCurve.Checked = True
             End If
             k_Control_Active = False

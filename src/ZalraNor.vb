@@ -333,20 +333,20 @@ Partial Public Class ZalraNor
     End Sub
 
     Private Sub btnColour_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnColour.Click
-        GuideLayerColour.FullOpen = True
-        GuideLayerColour.Color = btnColour.BackColor
-        If GuideLayerColour.ShowDialog() = DialogResult.OK Then
-            btnColour.BackColor = GuideLayerColour.Color
+        ColourDialog.FullOpen = True
+        ColourDialog.Color = btnColour.BackColor
+        If ColourDialog.ShowDialog() = DialogResult.OK Then
+            btnColour.BackColor = ColourDialog.Color
             RWRegistry.SetGuidesLayerColor(TreeView1.SelectedNode.Tag, New Integer() {btnColour.BackColor.R, btnColour.BackColor.G, btnColour.BackColor.B})
         End If
     End Sub
 
     ' The mask colour is stored as a Win32 colour, the way cmdReset_Click shows it.
     Private Sub btnMaskColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMaskColor.Click
-        GuideLayerColour.FullOpen = True
-        GuideLayerColour.Color = btnMaskColor.BackColor
-        If GuideLayerColour.ShowDialog() = DialogResult.OK Then
-            btnMaskColor.BackColor = GuideLayerColour.Color
+        ColourDialog.FullOpen = True
+        ColourDialog.Color = btnMaskColor.BackColor
+        If ColourDialog.ShowDialog() = DialogResult.OK Then
+            btnMaskColor.BackColor = ColourDialog.Color
             RWRegistry.SetMaskColor(TreeView1.SelectedNode.Tag, ColorTranslator.ToWin32(btnMaskColor.BackColor))
         End If
     End Sub
