@@ -83,8 +83,8 @@ Public Class FillsGallery
             Application.DoEvents()
             lstvFills.Items.Clear()
             lstvFills.View = View.LargeIcon
-            Dim imgListTree As New ImageList
-            With imgListTree
+            Dim imgListImages As New ImageList
+            With imgListImages
                 .ImageSize = New Size(32, 32)
             End With
             Dim strFolderPath As String
@@ -104,7 +104,7 @@ Public Class FillsGallery
 
                 ' The list of the gallery shown before is released.
                 If lstvFills.LargeImageList IsNot Nothing Then lstvFills.LargeImageList.Dispose()
-                lstvFills.LargeImageList = imgListTree
+                lstvFills.LargeImageList = imgListImages
                 Try
                     ' Any failure ends the listing with a message and keeps the items already
                     ' shown.
@@ -117,7 +117,7 @@ Public Class FillsGallery
                             ' the same text, so the two lines must stay in step or thumbnails will
                             ' not match.
                             ' A file with no thumbnail is listed without one.
-                            If imgThumbnail IsNot Nothing Then imgListTree.Images.Add(lstvItem.ToString(), imgThumbnail)
+                            If imgThumbnail IsNot Nothing Then imgListImages.Images.Add(lstvItem.ToString(), imgThumbnail)
                             Dim lstvSubItems(1) As ListViewItem.ListViewSubItem
                             lstvSubItems(0) = New ListViewItem.ListViewSubItem(lstvItem, "File")
                             lstvSubItems(1) = New ListViewItem.ListViewSubItem(lstvItem, xiFileInfo.LastWriteTime.ToShortDateString())

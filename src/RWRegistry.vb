@@ -20,21 +20,21 @@ Module RWRegistry
         bOptionPresent = False
         'check for x3 and/or Web Designer
         cKeyPath = "Software\\Xara"
-        Dim xCut As String
+        Dim sKeyName As String
         Try
             oKey = Registry.CurrentUser.OpenSubKey(cKeyPath)
             aSubKeys = oKey.GetSubKeyNames()
             oKey.Close()
             iIndex = 0
-            For Each xCut In aSubKeys
+            For Each sKeyName In aSubKeys
                 ' The length check must come first, because Substring(0, 5) throws on names
                 ' shorter than five characters. AndAlso skips the prefix tests for them. Matching
                 ' is case-insensitive on the first five letters, except the one full name.
-                If xCut.Length >= 5 AndAlso (xCut.Substring(0, 5).ToLower = "xarax" Or xCut.Substring(0, 5).ToLower = "xtrem" Or xCut.Substring(0, 5).ToLower = "webde" Or xCut.ToLower = "magixxtremee") Then
+                If sKeyName.Length >= 5 AndAlso (sKeyName.Substring(0, 5).ToLower = "xarax" Or sKeyName.Substring(0, 5).ToLower = "xtrem" Or sKeyName.Substring(0, 5).ToLower = "webde" Or sKeyName.ToLower = "magixxtremee") Then
                     ' Grows the array one slot ahead of the entry being written. The trim after
                     ' the loop removes the spare slot.
                     ReDim Preserve aVersions(iIndex + 1)
-                    aVersions(iIndex) = xCut
+                    aVersions(iIndex) = sKeyName
                     iIndex = iIndex + 1
                 End If
             Next
@@ -107,20 +107,20 @@ Module RWRegistry
         ' Recent files are the value names and values of this key, not its subkeys.
         Dim ListPath As String = Path & "\\Options\\Recent File List"
         Dim m_kkey As RegistryKey = Registry.CurrentUser.OpenSubKey(ListPath)
-        Dim subkeys() As String = m_kkey.GetValueNames()
-        Dim subkey As String
+        Dim valueNames() As String = m_kkey.GetValueNames()
+        Dim valueName As String
         m_kkey.Close()
         Dim aOurList() As String
         Dim iIndex As Integer = 0
-        For Each subkey In subkeys
+        For Each valueName In valueNames
             ' The array grows before the filter runs, so skipped names leave a spare slot. That
             ' slot is overwritten by the next file or removed by the final trim.
             ReDim Preserve aOurList(iIndex + 1)
             ' Value names containing "list" are skipped. This keeps settings such as FileListSize,
             ' read from this same key, out of the file list.
-            If InStr(subkey.ToLower, "list") = 0 Then
+            If InStr(valueName.ToLower, "list") = 0 Then
                 ' Entry format is "value name;file path".
-                aOurList(iIndex) = subkey & ";" & GetROFile(ListPath, subkey)
+                aOurList(iIndex) = valueName & ";" & GetROFile(ListPath, valueName)
                 iIndex = iIndex + 1
             End If
         Next

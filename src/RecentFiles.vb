@@ -271,20 +271,18 @@ Public Class RecentFiles
             Dim TextData As [Byte]() = RawBinaryData.ReadBytes(SizeOfTextInBytes)
 
 
-            Dim Larg As Integer
-            Larg = RawBinaryData.ReadInt32()
-            Dim Tamanho As Integer
-            Tamanho = RawBinaryData.ReadInt32()
+            Dim ImageHeader As Integer
+            ImageHeader = RawBinaryData.ReadInt32()
+            Dim SizeOfImageInBytes As Integer
+            SizeOfImageInBytes = RawBinaryData.ReadInt32()
 
-            Dim ImageData As [Byte]() = RawBinaryData.ReadBytes(Tamanho)
+            Dim ImageData As [Byte]() = RawBinaryData.ReadBytes(SizeOfImageInBytes)
 
             ' The stream is left open because Image.FromStream needs it for as long as the image
             ' is used.
             Dim memImage As New IO.MemoryStream(ImageData)
 
-            Dim Imagen = System.Drawing.Image.FromStream(memImage)
-
-            Return Imagen
+            Return System.Drawing.Image.FromStream(memImage)
         Catch ex As Exception
 
         Finally

@@ -14,9 +14,9 @@ Module Thumbnails
             Dim headerInt As Integer = br.ReadInt32()
             Dim lenItems As Integer = br.ReadInt32()
             Dim overview() As Byte = br.ReadBytes(lenItems)
-            Dim thumbSizeInt As Integer = br.ReadInt32()
-            Dim thumbSizeStr As Integer = br.ReadInt32()
-            Dim byteStream() As Byte = br.ReadBytes(thumbSizeStr)
+            Dim imageHeaderInt As Integer = br.ReadInt32()
+            Dim lenImage As Integer = br.ReadInt32()
+            Dim byteStream() As Byte = br.ReadBytes(lenImage)
             ' ms stays open because an Image made by FromStream needs its stream while in use.
             Dim ms As New MemoryStream(byteStream)
             Dim thumbImage As Image = Image.FromStream(ms)
