@@ -106,10 +106,10 @@ Module RWRegistry
     Public Function GetROList(ByRef Path As String) As Array
         ' Recent files are the value names and values of this key, not its subkeys.
         Dim ListPath As String = Path & "\\Options\\Recent File List"
-        Dim m_kkey As RegistryKey = Registry.CurrentUser.OpenSubKey(ListPath)
-        Dim valueNames() As String = m_kkey.GetValueNames()
+        Dim m_key As RegistryKey = Registry.CurrentUser.OpenSubKey(ListPath)
+        Dim valueNames() As String = m_key.GetValueNames()
         Dim valueName As String
-        m_kkey.Close()
+        m_key.Close()
         Dim aOurList() As String
         Dim iIndex As Integer = 0
         For Each valueName In valueNames
